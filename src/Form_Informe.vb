@@ -751,30 +751,6 @@ Public Class Form_Informe
 
         Dim PuntoGPS As New regispuntosGPS
         Dim fila As Integer
-        Dim texto As String = ""
-        Dim colorbloque As Double
-        Dim ancho As Double
-        Dim largo As Double
-        Dim npu As Integer
-        Dim presen As Integer
-        Dim nombre As String = ""
-        Dim nombrext As String = ""
-        Dim tipo As String = ""
-        Dim refrepl As String
-        Dim fecha, hora As String
-        Dim coorx, coory, coorz As Double
-        Dim statgps1 As Integer
-        Dim nsatgps1 As Integer
-        Dim latgps1 As Double
-        Dim longgps1 As Double
-        Dim elevgps1 As Double
-        Dim statgps2 As Integer
-        Dim nsatgps2 As Integer
-        Dim latgps2 As Double
-        Dim longgps2 As Double
-        Dim elevgps2 As Double
-        Dim orien As Double
-        Dim difX, difY, distancia As Double
         Dim j As Integer
         Dim mat(26) As String
         Dim texto0 As String = ""
@@ -824,89 +800,7 @@ Public Class Form_Informe
 
         For fila = 0 To lista1 - 1
             PuntoGPS = CType(alist4(fila), regispuntosGPS)
-            nombre = PuntoGPS.npunto
-            coorx = PuntoGPS.coorx
-            coory = PuntoGPS.coory
-            coorz = PuntoGPS.coorz
-            fecha = PuntoGPS.fecha
-            hora = PuntoGPS.hora
-            statgps1 = PuntoGPS.estadoGPS1
-            nsatgps1 = PuntoGPS.NsatelitesGPS1
-            latgps1 = PuntoGPS.LatGPS1
-            longgps1 = PuntoGPS.LongGPS1
-            elevgps1 = PuntoGPS.ElevGPS1
-            statgps2 = PuntoGPS.estadoGPS2
-            nsatgps2 = PuntoGPS.NsatelitesGPS2
-            latgps2 = PuntoGPS.LatGPS2
-            longgps2 = PuntoGPS.LongGPS2
-            elevgps2 = PuntoGPS.ElevGPS2
-            orien = PuntoGPS.orientacion
-            colorbloque = PuntoGPS.colorBloque
-            largo = PuntoGPS.largo
-            ancho = PuntoGPS.ancho
-            presen = PuntoGPS.presentacion
-            tipo = PuntoGPS.tipo
-            difX = PuntoGPS.difX
-            difY = PuntoGPS.difY
-            distancia = PuntoGPS.distancia
-            refrepl = PuntoGPS.nomPuntReplan
-
-            ' And binds tighter than Or here. A P record passes for filter P or T, an R record
-            ' passes for filter R or T, and other types are never written.
-            If (tipoPunto = "P" Or tipoPunto = "T") And UCase(tipo) = "P" Or (tipoPunto = "R" Or tipoPunto = "T") And UCase(tipo) = "R" Then
-
-                If statgps1 = 0 Then texto = "INVALID"
-                If statgps1 = 1 Then texto = "AUTONOMOUS"
-                If statgps1 = 2 Then texto = "DGPS"
-                If statgps1 = 3 Then texto = "RTK_FLOAT"
-                If statgps1 = 4 Then texto = "RTK"
-
-                If statgps2 = 0 Then texto1 = "INVALID"
-                If statgps2 = 1 Then texto1 = "AUTONOMOUS"
-                If statgps2 = 2 Then texto1 = "DGPS"
-                If statgps2 = 3 Then texto1 = "RTK_FLOAT"
-                If statgps2 = 4 Then texto1 = "RTK"
-
-                If presen = 1 Then nombrext = "contorno"
-                If presen = 2 Then nombrext = "solido"
-
-                ' Value slots use the same field numbers as mat_txtCabecera, but they differ from
-                ' the grid columns. Here 22 is the type and 26 the distance, while the grid shows
-                ' distance in column 23.
-                mat(1) = Trim(nombre)
-                ' Format uses the current culture's decimal separator. Where that separator is a
-                ' comma, it matches the field delimiter.
-                mat(2) = Format(coorx, "0.000")
-                mat(3) = Format(coory, "0.000")
-                mat(4) = Format(coorz, "0.000")
-                mat(5) = Trim(fecha)
-                mat(6) = Trim(hora)
-                mat(7) = Trim(texto)
-                mat(8) = Format(nsatgps1, "0")
-                mat(9) = Format(latgps1, "0000.00000000")
-                mat(10) = Format(longgps1, "0000.00000000")
-                mat(11) = Format(elevgps1, "0.000")
-                mat(12) = Trim(texto1)
-                mat(13) = Format(nsatgps2, "0")
-                mat(14) = Format(latgps2, "0000.00000000")
-                mat(15) = Format(longgps2, "0000.00000000")
-                mat(16) = Format(elevgps2, "0.000")
-                mat(17) = Format(orien, "0.000")
-                ' The block colour is written as its integer value.
-                mat(18) = Format(colorbloque, "0")
-                mat(19) = Format(largo, "0.000")
-                mat(20) = Format(ancho, "0.000")
-                mat(21) = Trim(nombrext)
-                mat(22) = Trim(tipo)
-                mat(23) = Trim(refrepl)
-                mat(24) = Format(difX, "0.000")
-                mat(25) = Format(difY, "0.000")
-                mat(26) = Format(distancia, "0.000")
-
-                ' All 26 slots go through rutpunto, whether selected or not.
-                For npu = 1 To 26
-                    rutpunto(mat(npu))
-                Next
+            If rut_valoresPunto(PuntoGPS, tipoPunto, mat) Then
 
                 texto0 = ""
                 For j = 1 To ncampos
@@ -932,6 +826,208 @@ Public Class Form_Informe
         labInforme.Text = ""
         labInforme.BackColor = System.Drawing.Color.WhiteSmoke
 
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Reads one record into the value slots 1..26 that the ASCII and Word reports share. False
+    ''' when the record's type does not pass the filter tipoPunto.
+    ''' </summary>
+    Private Function rut_valoresPunto(ByVal PuntoGPS As regispuntosGPS, ByVal tipoPunto As String, ByVal mat() As String) As Boolean
+
+        Dim texto As String = ""
+        Dim texto1 As String = ""
+        Dim colorbloque As Double
+        Dim ancho As Double
+        Dim largo As Double
+        Dim npu As Integer
+        Dim presen As Integer
+        Dim nombre As String = ""
+        Dim nombrext As String = ""
+        Dim tipo As String = ""
+        Dim refrepl As String
+        Dim fecha, hora As String
+        Dim coorx, coory, coorz As Double
+        Dim statgps1 As Integer
+        Dim nsatgps1 As Integer
+        Dim latgps1 As Double
+        Dim longgps1 As Double
+        Dim elevgps1 As Double
+        Dim statgps2 As Integer
+        Dim nsatgps2 As Integer
+        Dim latgps2 As Double
+        Dim longgps2 As Double
+        Dim elevgps2 As Double
+        Dim orien As Double
+        Dim difX, difY, distancia As Double
+
+        nombre = PuntoGPS.npunto
+        coorx = PuntoGPS.coorx
+        coory = PuntoGPS.coory
+        coorz = PuntoGPS.coorz
+        fecha = PuntoGPS.fecha
+        hora = PuntoGPS.hora
+        statgps1 = PuntoGPS.estadoGPS1
+        nsatgps1 = PuntoGPS.NsatelitesGPS1
+        latgps1 = PuntoGPS.LatGPS1
+        longgps1 = PuntoGPS.LongGPS1
+        elevgps1 = PuntoGPS.ElevGPS1
+        statgps2 = PuntoGPS.estadoGPS2
+        nsatgps2 = PuntoGPS.NsatelitesGPS2
+        latgps2 = PuntoGPS.LatGPS2
+        longgps2 = PuntoGPS.LongGPS2
+        elevgps2 = PuntoGPS.ElevGPS2
+        orien = PuntoGPS.orientacion
+        colorbloque = PuntoGPS.colorBloque
+        largo = PuntoGPS.largo
+        ancho = PuntoGPS.ancho
+        presen = PuntoGPS.presentacion
+        tipo = PuntoGPS.tipo
+        difX = PuntoGPS.difX
+        difY = PuntoGPS.difY
+        distancia = PuntoGPS.distancia
+        refrepl = PuntoGPS.nomPuntReplan
+
+        ' And binds tighter than Or here. A P record passes for filter P or T, an R record
+        ' passes for filter R or T, and other types are never written.
+        If (tipoPunto = "P" Or tipoPunto = "T") And UCase(tipo) = "P" Or (tipoPunto = "R" Or tipoPunto = "T") And UCase(tipo) = "R" Then
+
+            If statgps1 = 0 Then texto = "INVALID"
+            If statgps1 = 1 Then texto = "AUTONOMOUS"
+            If statgps1 = 2 Then texto = "DGPS"
+            If statgps1 = 3 Then texto = "RTK_FLOAT"
+            If statgps1 = 4 Then texto = "RTK"
+
+            If statgps2 = 0 Then texto1 = "INVALID"
+            If statgps2 = 1 Then texto1 = "AUTONOMOUS"
+            If statgps2 = 2 Then texto1 = "DGPS"
+            If statgps2 = 3 Then texto1 = "RTK_FLOAT"
+            If statgps2 = 4 Then texto1 = "RTK"
+
+            If presen = 1 Then nombrext = "contorno"
+            If presen = 2 Then nombrext = "solido"
+
+            ' Value slots use the same field numbers as mat_txtCabecera, but they differ from
+            ' the grid columns. Here 22 is the type and 26 the distance, while the grid shows
+            ' distance in column 23.
+            mat(1) = Trim(nombre)
+            ' Format uses the current culture's decimal separator. Where that separator is a
+            ' comma, it matches the field delimiter.
+            mat(2) = Format(coorx, "0.000")
+            mat(3) = Format(coory, "0.000")
+            mat(4) = Format(coorz, "0.000")
+            mat(5) = Trim(fecha)
+            mat(6) = Trim(hora)
+            mat(7) = Trim(texto)
+            mat(8) = Format(nsatgps1, "0")
+            mat(9) = Format(latgps1, "0000.00000000")
+            mat(10) = Format(longgps1, "0000.00000000")
+            mat(11) = Format(elevgps1, "0.000")
+            mat(12) = Trim(texto1)
+            mat(13) = Format(nsatgps2, "0")
+            mat(14) = Format(latgps2, "0000.00000000")
+            mat(15) = Format(longgps2, "0000.00000000")
+            mat(16) = Format(elevgps2, "0.000")
+            mat(17) = Format(orien, "0.000")
+            ' The block colour is written as its integer value.
+            mat(18) = Format(colorbloque, "0")
+            mat(19) = Format(largo, "0.000")
+            mat(20) = Format(ancho, "0.000")
+            mat(21) = Trim(nombrext)
+            mat(22) = Trim(tipo)
+            mat(23) = Trim(refrepl)
+            mat(24) = Format(difX, "0.000")
+            mat(25) = Format(difY, "0.000")
+            mat(26) = Format(distancia, "0.000")
+
+            ' All 26 slots go through rutpunto, whether selected or not.
+            For npu = 1 To 26
+                rutpunto(mat(npu))
+            Next
+            Return True
+        End If
+        Return False
+    End Function
+
+
+    ''' <summary>
+    ''' The Word twin of rut_generaInforme_ASC: the same checks and rows, written under headings
+    ''' that repeat what the form shows, as a table whose columns take the widths of matTamCabecera.
+    ''' </summary>
+    Private Sub rut_generaInforme_DOC(ByVal nomInformeTot As String, ByVal tipoPunto As String, ByVal ncampos As Integer, ByVal txtTipoformato As String, ByVal matlista As System.Array, ByVal mattxtCabecera As System.Array, ByVal matTamCabecera As System.Array)
+
+        Dim PuntoGPS As New regispuntosGPS
+        Dim fila As Integer
+        Dim j As Integer
+        Dim mat(26) As String
+        Dim errad As Integer
+        Dim filas As New List(Of String())
+        Dim oWord As Word.Application
+        Dim oDoc As Word.Document
+        Dim oPara As Word.Paragraph
+        Dim oTabla As Word.Table
+
+        If comprobar_fichero_abierto(nomInformeTot) = True Then
+            Cursor.Current = Windows.Forms.Cursors.Default
+            mensaje(frase29, "A", frase0, errad)
+            Exit Sub
+        End If
+
+        labInforme.Text = frase16
+        labInforme.BackColor = System.Drawing.Color.SandyBrown
+        System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
+
+        For fila = 0 To alist4.Count - 1
+            PuntoGPS = CType(alist4(fila), regispuntosGPS)
+            If rut_valoresPunto(PuntoGPS, tipoPunto, mat) Then
+                Dim valores(ncampos) As String
+                For j = 1 To ncampos
+                    valores(j) = mat(matlista(j))
+                Next
+                filas.Add(valores)
+            End If
+        Next
+
+        oWord = New Word.Application
+        oWord.Visible = False
+        oDoc = oWord.Documents.Add
+
+        ' Title, format, then the geodesy, crane and tracking groups as the form shows them: a
+        ' size above 10 marks a heading.
+        Dim titulos() As String = {frase12, frase15 & " " & txtTipoformato,
+            frase17, frase18 & " " & txtPais.Text, frase19 & " " & txtProyeccion.Text, frase20 & " " & txtDatum.Text,
+            frase21, frase23 & " " & txtAnchoGrua.Text, frase24 & " " & txtLargoGrua.Text,
+            frase25, frase26 & " " & txtDistFrontalTracking.Text, frase27 & " " & txtDistLateralTracking.Text}
+        Dim tamaños() As Integer = {16, 11, 12, 10, 10, 10, 12, 10, 10, 12, 10, 10}
+        For j = 0 To titulos.Length - 1
+            oPara = oDoc.Paragraphs.Add
+            parametros_Doc(oPara, oDoc, titulos(j), "Arial", tamaños(j), "", If(tamaños(j) > 10, "negritasi", "negritano"), "subrayadono", If(j = 0, "azul", "negro"), 6)
+            oPara.Range.InsertParagraphAfter()
+        Next
+
+        ' Row 1 holds the header texts; the records follow from row 2.
+        oTabla = oDoc.Tables.Add(oDoc.Paragraphs.Add.Range, filas.Count + 1, ncampos)
+        For j = 1 To ncampos
+            oTabla.Cell(1, j).Range.Text = mattxtCabecera(matlista(j))
+            oTabla.Cell(1, j).Range.Font.Bold = True
+            oTabla.Columns(j).Width = matTamCabecera(matlista(j))
+        Next
+        For fila = 0 To filas.Count - 1
+            For j = 1 To ncampos
+                oTabla.Cell(fila + 2, j).Range.Text = filas(fila)(j)
+            Next
+        Next
+
+        oDoc.SaveAs(nomInformeTot)
+        oDoc.Close()
+        oWord.Quit()
+
+        Cursor.Current = Windows.Forms.Cursors.Default
+
+        MsgBox(frase22, MsgBoxStyle.Information, frase0)
+        labInforme.Text = ""
+        labInforme.BackColor = System.Drawing.Color.WhiteSmoke
 
     End Sub
 

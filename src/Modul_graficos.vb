@@ -239,7 +239,7 @@ Partial Module Modul_graficos
     ''' points, stake-out points, DXF1, DXF2, compass, then receivers, crane and guidance. modo
     ''' "GPS" repaints only the GPS layers.
     ''' </summary>
-    Sub dibuja_fondo(ByRef oMov As cMoviles, ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oGru As cGrua, ByVal limpiar As Boolean, ByVal modo As String)
+    Sub dibuja_fondo(ByRef oMov As cMoviles, ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oGru As cGrua, Optional ByVal limpiar As Boolean = True, Optional ByVal modo As String = "tot")
         Dim otro As Integer
         Dim tipoPunto As Integer
         Dim colorGPS, colorremplazo As Double

@@ -38,6 +38,18 @@ Module Modul_variables
     Public Const GPS_ESTADO_DESCONECTADO = "Desconectado"
     Public Const GPS_ESTADO_CONECTANDO = "Conectando..."
 
+    'modalidad de la grúa (grua_Modalidad)
+    Public Enum enumCraneMode
+        pluma = 1
+        pluma_planta = 2
+        pluma_salto = 3
+    End Enum
+
+    'acción en curso sobre el plano (accionmom)
+    Public Enum enumAccion
+        ninguna = 0
+    End Enum
+
     Public GPS1_ModoEstadoMinimo As Boolean
     Public GPS2_ModoEstadoMinimo As Boolean
 

@@ -5,6 +5,11 @@ Public Class cEquipo
     Private WithEvents oBuffer As New ClaseBufferDevice
     Public Event Datos_NMEA_Recibidos(ByVal datos As String)
 
+    'Estado sin enlace
+    Public Enum e_estados
+        Desconectado = -1
+    End Enum
+
     'Conexión común
     Private m_TipoComunicacion As Integer '0= socket , 1 =puerto serie
 

@@ -615,6 +615,18 @@ Public Class cProyecto
             mensaje(msg, "A", msgtitulo, respusuario)
         End If
 
+        AplicarGeodesia()
+
+    End Sub
+    ''' <summary>
+    ''' Sets the projection globals from the geodesy tables for the chosen country, projection,
+    ''' datum and geoid.
+    ''' </summary>
+    Public Sub AplicarGeodesia()
+        Dim a As Integer
+        Dim b As String
+        Dim moLCentral As Double
+        Dim msg1 As String
         b = ""
         Dim Nerr As Integer
         Dim X10, X11, V1, V2, V3 As String

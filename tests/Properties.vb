@@ -1,0 +1,2 @@
+' One program, one UI thread: the tests run one after another.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
