@@ -520,7 +520,7 @@ Partial Public Class Form1
             registro.npunto = Trim(konta)
             registro.coorx = coorx
             registro.coory = coory
-            registro.coorz = oEquipo.UTM_CotaElipsoidal
+            registro.coorz = oEquipo.UTM_CotaOrtometrica
             registro.fecha = fecha
             registro.hora = hora
             registro.estadoGPS1 = oEquipo.Estado
