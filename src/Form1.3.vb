@@ -220,7 +220,7 @@ Partial Public Class Form1
 
     ' aviso de trama recibida
     Private Sub Datos_NMEA_Recibidos(ByVal sCadena As String) Handles oEquipo.Datos_NMEA_Recibidos, oEquipo2.Datos_NMEA_Recibidos
-        Dim sCadena_hora As String = Date.Now.ToString("hh:mm:ss")
+        Dim sCadena_hora As String = Date.Now.ToString("HH:mm:ss")
         Dim oLogElement As cLogElement
 
         oLogElement = New cLogElement()

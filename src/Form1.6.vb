@@ -597,9 +597,7 @@ Partial Public Class Form1
         Dim Registro As Date = Date.Now
 
 
-        ' "hh" is a 12-hour hour with no AM/PM marker, so 01:05:00 and 13:05:00 log as the same
-        ' text.
-        texto = Registro.ToString("hh:mm:ss")
+        texto = Registro.ToString("HH:mm:ss")
 
 
         ' While recording, every tick writes a START entry and six raw entries, including GPS2
