@@ -103,10 +103,9 @@ Partial Public Class Form1
 
             If oEquipo.Estado > 0 Then
 
-                ' Val returns 0 for a string that is not numeric. The stored ellipsoidal height is
-                ' passed in as the input height and is overwritten below with the computed one.
-                ' Results come back through the ByRef arguments.
-                Call calcular_Proyectadas(Val(oEquipo.Longitud_Str), Val(oEquipo.Latitud_Str), Val(oEquipo.UTM_CotaElipsoidal), 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
+                ' Val returns 0 for a string that is not numeric. The input height is the receiver's
+                ' ellipsoidal height; results come back through the ByRef arguments.
+                Call calcular_Proyectadas(Val(oEquipo.Longitud_Str), Val(oEquipo.Latitud_Str), oEquipo.GEO_CotaElipsoidal, 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
                 ' With no geoid model and the constant option set, the orthometric height is the
                 ' ellipsoidal height plus the project constant. For example, 52.310 + (-49.800) =
                 ' 2.510. In every other case it is set equal to the ellipsoidal height, replacing
@@ -140,7 +139,7 @@ Partial Public Class Form1
 
                 ' GPS2 reuses the same locals, which overwrites the GPS1 results. This is harmless
                 ' only because GPS1 has already copied them into oEquipo.
-                Call calcular_Proyectadas(Val(oEquipo2.Longitud_Str), Val(oEquipo2.Latitud_Str), Val(oEquipo2.UTM_CotaElipsoidal), 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
+                Call calcular_Proyectadas(Val(oEquipo2.Longitud_Str), Val(oEquipo2.Latitud_Str), oEquipo2.GEO_CotaElipsoidal, 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
                 If oProyecto.geo_Geoide = 0 And oProyecto.geo_checkConstante = 1 Then
                     cotaOrtonormal = cotaElipsoidal + Val(oProyecto.geo_Constante)
                 Else
