@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.IO.Ports
 Imports System.Threading
 
@@ -9,6 +10,7 @@ Imports System.Threading
 Public Class cSerialcommunication
 
     Private puerto As SerialPort
+    Private flujo As Stream
     Private hiloLectura As Thread
 
     Public PortName As String
@@ -25,34 +27,44 @@ Public Class cSerialcommunication
         Try
             puerto = New SerialPort(PortName, BaudRate, Parity.None, 8, StopBits.One)
             puerto.Open()
+            flujo = puerto.BaseStream
+        Catch ex As IOException When File.Exists(PortName)
+            ' Mono's SerialPort cannot open a pseudo-terminal (such as one end of a socat pair),
+            ' as it has no modem lines to set; the device is then read as a file.
+            puerto = Nothing
+            Try
+                flujo = New FileStream(PortName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
+            Catch ex2 As Exception
+                Return False
+            End Try
         Catch ex As Exception
             puerto = Nothing
             Return False
         End Try
         hiloLectura = New Thread(AddressOf LeerPuerto)
         hiloLectura.IsBackground = True
-        hiloLectura.Start(puerto)
+        hiloLectura.Start(flujo)
         Return True
     End Function
 
     Public Sub ClosePort()
-        Dim p As SerialPort = puerto
+        Dim f As Stream = flujo
+        flujo = Nothing
+        Try
+            If f IsNot Nothing Then f.Close()
+            If puerto IsNot Nothing Then puerto.Close()
+        Catch ex As Exception
+        End Try
         puerto = Nothing
-        If p IsNot Nothing Then
-            Try
-                p.Close()
-            Catch ex As Exception
-            End Try
-        End If
     End Sub
 
     Private Sub LeerPuerto(ByVal estado As Object)
-        Dim p As SerialPort = estado
+        Dim f As Stream = estado
         Dim nuevosDatos As String = ""
         Dim buffer(255) As Byte
         Try
-            While p Is puerto
-                Dim leidos As Integer = p.Read(buffer, 0, buffer.Length)
+            While f Is flujo
+                Dim leidos As Integer = f.Read(buffer, 0, buffer.Length)
                 If leidos = 0 Then Exit While
                 nuevosDatos &= System.Text.Encoding.ASCII.GetString(buffer, 0, leidos)
                 Dim pos As Integer = nuevosDatos.IndexOf(vbCrLf)
@@ -66,7 +78,7 @@ Public Class cSerialcommunication
         Catch ex As Exception
         End Try
         ' A port closed by ClosePort ends quietly; any other end means the link was lost.
-        If p Is puerto Then
+        If f Is flujo Then
             ClosePort()
             RaiseEvent ConexionTerminada()
         End If

@@ -37,11 +37,18 @@ Module GnssReceiver
                 hilo.Start()
             Loop
         Else
-            Using puerto As New SerialPort(args(0), 9600, Parity.None, 8, StopBits.One)
+            Dim destino As Stream
+            Try
+                Dim puerto As New SerialPort(args(0), 9600, Parity.None, 8, StopBits.One)
                 puerto.Open()
-                Console.WriteLine("escribiendo en " & args(0))
-                Emitir(puerto.BaseStream)
-            End Using
+                destino = puerto.BaseStream
+            Catch ex As IOException When File.Exists(args(0))
+                ' Mono's SerialPort cannot open a pseudo-terminal (no modem lines): write the
+                ' device as a file.
+                destino = New FileStream(args(0), FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
+            End Try
+            Console.WriteLine("escribiendo en " & args(0))
+            Emitir(destino)
         End If
         Return 0
     End Function
