@@ -48,10 +48,12 @@ Public Module Programa
                          CType(principal, Form1).Timer1.Enabled = False
                          principal.Close()
                      End If
+                     ' As at a fresh start, nothing is drawn until Form1_Load allows it.
+                     PuedeDibujaFondo = False
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     Dim app As New My.MyApplication
+                     Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
                      principal.Show()
@@ -102,5 +104,40 @@ Public Module Programa
             Thread.Sleep(50)
         Loop
     End Sub
+
+    ''' <summary>Presses a key on form f as the keyboard does (its KeyDown). Run it on the UI thread.</summary>
+    Public Sub Tecla(ByVal f As Form, ByVal k As Keys)
+        f.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {New KeyEventArgs(k)})
+    End Sub
+
+    ''' <summary>
+    ''' Answers the open or save file dialog that accion shows: writes ruta in its file name box and
+    ''' presses its accept button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
+        Dim d As Form = Abrir(Of Form)(accion, Function(f) f.GetType().DeclaringType Is GetType(CommonDialog))
+        EnUI(Sub()
+                 d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = ruta
+                 CType(d.AcceptButton, Button).PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>The message box (MsgBox) that accion shows, once it shows, with its message text.</summary>
+    Public Function AbrirMsgBox(ByVal accion As Action, ByRef texto As String) As Form
+        Dim d As Form = Abrir(Of Form)(accion, Function(f) f.GetType().Name = "MessageBoxForm")
+        texto = EnUI(Function() CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)))
+        Return d
+    End Function
+
+    ''' <summary>As Abrir, for the first shown form of type T that also meets cual.</summary>
+    Public Function Abrir(Of T As Form)(ByVal accion As Action, ByVal cual As Func(Of T, Boolean)) As T
+        ancla.BeginInvoke(accion)
+        Dim dialogo As T = Nothing
+        Esperar(Function()
+                    dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso cual(f))
+                    Return dialogo IsNot Nothing
+                End Function)
+        Return dialogo
+    End Function
 
 End Module
