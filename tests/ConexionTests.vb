@@ -4,6 +4,11 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>Connect and disconnect (F1): simulation replay, refusal, and receivers over TCP and serial.</summary>
 Public Class ConexionTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        PararTimer()
+    End Sub
 
     ' GPS1 at 41°23.1'N 2°10.404'E, 52.31 m, RTK fixed with 12 satellites: UTM 31N (ETRS89)
     ' E 430887.46, N 4581826.75.
@@ -23,9 +28,10 @@ Public Class ConexionTests
         Return fichero
     End Function
 
-    ''' <summary>Files dialog: choose the log, tick the simulation, Aceptar; then F1 and wait for the fix.</summary>
-    Friend Shared Sub ConectarSimulacion(ByVal f As Form1, ByVal log As String)
+    ''' <summary>Files dialog: antes, choose the log, tick the simulation, Aceptar; then F1 and wait for the fix.</summary>
+    Friend Shared Sub ConectarSimulacion(ByVal f As Form1, ByVal log As String, Optional ByVal antes As Action(Of Form_configArchivos) = Nothing)
         Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        If antes IsNot Nothing Then antes(d)
         ElegirFichero(Sub() d.eligeFicheroLog.PerformClick(), log)
         EnUI(Sub()
                  d.CheckReproducirLog.Checked = True

@@ -29,6 +29,8 @@ Public Module Programa
             For Each f In New String() {"BlocsCFG.ini", "Forms_Informes.ini", "Idiomas/ES.ini"}
                 originales(f) = File.ReadAllBytes(Path.Combine(Carpeta, f))
             Next
+            ' Leaves them shipped for the next run too.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e) Restaurar()
             Dim listo As New ManualResetEvent(False)
             hiloUI = New Thread(Sub()
                                     ancla = New Control
@@ -112,7 +114,7 @@ Public Module Programa
 
     ''' <summary>
     ''' Answers the open or save file dialog that accion shows: writes ruta in its file name box and
-    ''' presses its accept button.
+    ''' presses its accept button; returns once it has closed.
     ''' </summary>
     Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
         Dim d As Form = Abrir(Of Form)(accion, Function(f) f.GetType().DeclaringType Is GetType(CommonDialog))
@@ -120,6 +122,7 @@ Public Module Programa
                  d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = ruta
                  CType(d.AcceptButton, Button).PerformClick()
              End Sub)
+        Esperar(Function() Not d.Visible)
     End Sub
 
     ''' <summary>The message box (MsgBox) that accion shows, once it shows, with its message text.</summary>
@@ -139,5 +142,10 @@ Public Module Programa
                 End Function)
         Return dialogo
     End Function
+
+    ''' <summary>Stops the main form's timer, so that a test that connected leaves nothing ticking (Mono hangs at exit otherwise).</summary>
+    Public Sub PararTimer()
+        If principal IsNot Nothing Then EnUI(Sub() CType(principal, Form1).Timer1.Enabled = False)
+    End Sub
 
 End Module
