@@ -51,7 +51,7 @@ Public Module Programa
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     Dim app As New My.MyApplication
+                     Dim app As New Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
                      principal.Show()
