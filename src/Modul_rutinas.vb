@@ -258,9 +258,9 @@ Module Modul_rutinas
         ' Falls back to ES.ini when no language file is set. oProyecto must be assigned before any
         ' caption is read. A missing label returns "".
         If Not (Trim(oProyecto.Fichidioma) = "") Then
-            nomfichlang = filetxtproyecto & "\idiomas\" & oProyecto.Fichidioma
+            nomfichlang = filetxtproyecto & "\Idiomas\" & oProyecto.Fichidioma
         Else
-            nomfichlang = filetxtproyecto & "\idiomas\ES.ini"
+            nomfichlang = filetxtproyecto & "\Idiomas\ES.ini"
         End If
         leeretiqueta = archconfig.IniGet(nomfichlang, grupo, etiqueta, "")
 
