@@ -40,7 +40,8 @@ Public Class CIniArray
                 lineas.Insert(fin + 1, nueva)
             End If
         End If
-        File.WriteAllLines(sFileName, lineas, Codificacion)
+        ' Lines end in CRLF as Windows writes them, whatever the platform's own line end.
+        File.WriteAllText(sFileName, String.Join(vbCrLf, lineas) & vbCrLf, Codificacion)
     End Sub
 
     Private Function LeerLineas(ByVal sFileName As String) As List(Of String)
