@@ -51,7 +51,9 @@ Public Module Programa
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     Dim app As New My.MyApplication
+                     ' As when the program starts: a new form's first resize must not draw yet.
+                     PuedeDibujaFondo = False
+                     Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
                      principal.Show()
@@ -102,5 +104,55 @@ Public Module Programa
             Thread.Sleep(50)
         Loop
     End Sub
+
+    ''' <summary>
+    ''' As Iniciar(True), but preparar runs after the shipped files are put back and before the
+    ''' program starts, so the fresh main form reads the data files as preparar leaves them.
+    ''' </summary>
+    Public Function IniciarTras(ByVal preparar As Action) As Form1
+        Iniciar()
+        EnUI(Sub()
+                 CType(principal, Form1).Timer1.Enabled = False
+                 principal.Close()
+             End Sub)
+        Restaurar()
+        preparar()
+        EnUI(Sub()
+                 PuedeDibujaFondo = False
+                 Dim app As New Global.Neptune_Crane.My.MyApplication
+                 app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+                 principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
+                 principal.Show()
+             End Sub)
+        Esperar(Function() principal.Visible)
+        Return principal
+    End Function
+
+    ''' <summary>
+    ''' Answers the open or save dialog that accion shows as a user does: types nombre into the
+    ''' dialog's own name box and presses its OK button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal dialogo As FileDialog, ByVal accion As Action, ByVal nombre As String)
+        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo)
+        ancla.BeginInvoke(accion)
+        Esperar(Function() CType(campo("form"), Form).Visible)
+        EnUI(Sub()
+                 CType(campo("fileNameComboBox"), ComboBox).Text = nombre
+                 CType(campo("openSaveButton"), Button).PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>Waits for the program's own message box, presses its first button and returns its text.</summary>
+    Public Function CerrarMensaje() As String
+        Dim m As FormMsgBox = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(f) f.Visible)
+                    Return m IsNot Nothing
+                End Function)
+        Return EnUI(Function()
+                        m.boton1.PerformClick()
+                        Return m.frase
+                    End Function)
+    End Function
 
 End Module
