@@ -155,4 +155,21 @@ Public Module Programa
                     End Function)
     End Function
 
+    ''' <summary>
+    ''' Waits for a MsgBox (under Mono a MessageBoxForm), answers it with respuesta as its buttons do
+    ''' and returns the message text.
+    ''' </summary>
+    Public Function CerrarMsgBox(Optional ByVal respuesta As DialogResult = DialogResult.OK) As String
+        Dim m As Form = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+                    Return m IsNot Nothing
+                End Function)
+        Return EnUI(Function()
+                        Dim texto = CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m))
+                        m.DialogResult = respuesta
+                        Return texto
+                    End Function)
+    End Function
+
 End Module
