@@ -21,7 +21,8 @@ Namespace Global.Aladdin.HASP
     End Structure
 
     Public Class Hasp
-        Public Const SessionInfo As String = "<haspformat format=""sessioninfo""/>"
+        ' The format asked of GetSessionInfo; with no key there is no session to describe.
+        Public Const SessionInfo As String = "sessioninfo"
 
         Public Sub New(ByVal feature As HaspFeature)
         End Sub
