@@ -179,7 +179,7 @@ Partial Module Modul_graficos
                                 While Not EOF(canfile) ' realiza el bucle hasta el final del fichero
                                     campo1 = LineInput(canfile)
                                     campo2 = LineInput(canfile)
-                                    If Trim(campo1) = "0" And campo2 = "SEQEND" Then
+                                    If Trim(campo1) = "0" And campo2 = "SEQEND" And polylineact Then
                                         GoTo 10
                                     ElseIf Trim(campo1) = "62" Then
                                         colornum = Val(campo2)
