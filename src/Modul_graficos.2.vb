@@ -547,6 +547,8 @@ Partial Module Modul_graficos
             xmaxfijo = xmaxventa
             yminfijo = yminventa
             ymaxfijo = ymaxventa
+            ' One pan per redraw: a later redraw that sets no zoom code must not pan again.
+            zoom = -1
         End If
 
         If zoom = 5 Then 'zoom rueda arriba (ha de estar contemplado en mouse_wheel)
