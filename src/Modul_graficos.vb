@@ -553,7 +553,7 @@ Partial Module Modul_graficos
         Else
             ' In this mode incregrides stays 0, so the loop tests reduce to "line < max". The
             ' loops then stop at the first line that reaches the extent.
-            If Not oProyecto.grid_lineasfijas = 0 Then
+            If Not oProyecto.grid_lineasintervalo = 0 Then
                 increGridx = oProyecto.grid_lineasintervalo
                 increGridy = oProyecto.grid_lineasintervalo
                 ind = Fix(xminfijo / increGridx)
