@@ -27,7 +27,7 @@ Partial Public Class Form_configGrua
         'MODULO GRUA
 
         'remarcamos el cero de ordenadas de las gruas
-        Dim modalidad As Integer = comboModalidad.SelectedIndex
+        Dim modalidad As Integer = comboModalidad.SelectedIndex + 1
         ' When drawing is disabled, nothing is rebuilt and the previous image stays.
         If dibujogruaEnabled = False Then Exit Sub
         ' A new bitmap is made on every call, so each redraw starts from a blank image.
