@@ -132,14 +132,14 @@ Partial Public Class Form_configGrua
         oGrua.ancho_Grua = Val(txtAnchoGrua.Text)
         oGrua.distseguridad_Grua = Val(txtDistaSegur.Text)
 
-        ' The point coordinates go only to oGrua, not to oProyecto. Their boxes are disabled, so
-        ' they hold the values loaded at startup.
-        oGrua.Xpunto1_Grua = Val(txtXpunto1.Text)
-        oGrua.Ypunto1_Grua = Val(txtYpunto1.Text)
-        oGrua.Xpunto2_Grua = Val(txtXpunto2.Text)
-        oGrua.Ypunto2_Grua = Val(txtYpunto2.Text)
-        oGrua.Xpunto3_Grua = Val(txtXpunto3.Text)
-        oGrua.Ypunto3_Grua = Val(txtYpunto3.Text)
+        ' The assistant's three points go to oProyecto, which the dialog and the .gps and .log
+        ' headers read.
+        oProyecto.grua_Xpunto1 = Val(txtXpunto1.Text)
+        oProyecto.grua_Ypunto1 = Val(txtYpunto1.Text)
+        oProyecto.grua_Xpunto2 = Val(txtXpunto2.Text)
+        oProyecto.grua_Ypunto2 = Val(txtYpunto2.Text)
+        oProyecto.grua_Xpunto3 = Val(txtXpunto3.Text)
+        oProyecto.grua_Ypunto3 = Val(txtYpunto3.Text)
 
         ' Saved before the main window reads the display flags below.
         oProyecto.GuardarConfiguracion(oProyecto.archivoini)
