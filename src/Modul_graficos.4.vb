@@ -511,10 +511,6 @@ Partial Module Modul_graficos
                         While Not EOF(canfile) ' realiza el bucle hasta el final del fichero
                             campo1 = LineInput(canfile)
                             campo2 = LineInput(canfile)
-                            If Trim(campo1) = "0" And campo2 = "ENDSEC" Then
-                                FileClose(canfile)
-                                GoTo salirdfdx
-                            End If
                             ' Colour here comes only from group 62, not from the layer table, so
                             ' without a 62 the text takes the colour of the entity read before it.
                             ' Coordinates, rotation and alignment point that the entity lacks also
@@ -590,10 +586,6 @@ Partial Module Modul_graficos
                             campo1 = LineInput(canfile)
                             campo2 = LineInput(canfile)
 
-                            If Trim(campo1) = "0" And campo2 = "ENDSEC" Then
-                                FileClose(canfile)
-                                GoTo salirdfdx
-                            End If
                             If Trim(campo1) = "62" Then
                                 colornum = Val(campo2)
                             End If
@@ -657,10 +649,6 @@ Partial Module Modul_graficos
                         While Not EOF(canfile) ' realiza el bucle hasta el final del fichero
                             campo1 = LineInput(canfile)
                             campo2 = LineInput(canfile)
-                            If Trim(campo1) = "0" And campo2 = "ENDSEC" Then
-                                FileClose(canfile)
-                                GoTo salirdfdx
-                            End If
                             ' As with TEXT, colour comes only from group 62, and missing
                             ' coordinates keep earlier values.
                             If Trim(campo1) = "62" Then
@@ -722,10 +710,6 @@ Partial Module Modul_graficos
                         While Not EOF(canfile) ' realiza el bucle hasta el final del fichero
                             campo1 = LineInput(canfile)
                             campo2 = LineInput(canfile)
-                            If Trim(campo1) = "0" And campo2 = "ENDSEC" Then
-                                FileClose(canfile)
-                                GoTo salirdfdx
-                            End If
                             If Trim(campo1) = "62" Then
                                 colornum = Val(campo2)
                             End If
