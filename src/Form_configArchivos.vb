@@ -415,9 +415,10 @@ Public Class Form_configArchivos
         If dialogoascGPS.ShowDialog = Windows.Forms.DialogResult.OK Then
             oProyecto.nomASC_puntosGPS = dialogoascGPS.FileName
             halla_path(dialogoascGPS.FileName, oProyecto.ruta_puntosGPS)
+            txtFicheroPuntosGPS.Text = oProyecto.nomASC_puntosGPS
+            puntosGPScargado = False
 
-            ' An existing file is only recorded here; loading waits for Aceptar, which acts only
-            ' while puntosGPScargado is False.
+            ' An existing file is only recorded here; clearing the flag makes Aceptar load it.
             If File.Exists(oProyecto.nomASC_puntosGPS) = False Then
                 mensaje(frase21, "SN", frase0, resp)
                 ' 7 and 6 are the standard MsgBoxResult values for No and Yes.
