@@ -51,7 +51,9 @@ Public Module Programa
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     Dim app As New My.MyApplication
+                     ' As in a fresh run, nothing is drawn until the new form's Load allows it.
+                     PuedeDibujaFondo = False
+                     Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
                      principal.Show()
@@ -102,5 +104,49 @@ Public Module Programa
             Thread.Sleep(50)
         Loop
     End Sub
+
+    ''' <summary>
+    ''' Starts accion on the UI thread without waiting, as a click that opens a file dialog, then
+    ''' answers that dialog: writes ruta as the file name and presses its Open/Save button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
+        ancla.BeginInvoke(accion)
+        Dim d As Form = Nothing
+        Esperar(Function()
+                    d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                    Return d IsNot Nothing
+                End Function)
+        EnUI(Sub()
+                 Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
+                 nombre.Text = ruta
+                 d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
+    Public Sub Responder(ByVal n As Integer)
+        Dim m = Abrir(Of FormMsgBox)(Sub()
+                                       End Sub)
+        EnUI(Sub() CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Whether anything other than the background is drawn on the plan within lado pixels of the
+    ''' world point (x, y).
+    ''' </summary>
+    Public Function Pintado(ByVal f As Form1, ByVal x As Double, ByVal y As Double, Optional ByVal lado As Integer = 1) As Boolean
+        Return EnUI(Function()
+                        Dim px, py As Double
+                        conversion_coordenadas(x, y, px, py)
+                        Dim bmp = CType(f.ventaplan.Image, Bitmap)
+                        Dim fondo = f.ventaplan.BackColor.ToArgb()
+                        For i = Math.Max(0, CInt(px) - lado) To Math.Min(bmp.Width - 1, CInt(px) + lado)
+                            For j = Math.Max(0, CInt(py) - lado) To Math.Min(bmp.Height - 1, CInt(py) + lado)
+                                If bmp.GetPixel(i, j).ToArgb() <> fondo Then Return True
+                            Next
+                        Next
+                        Return False
+                    End Function)
+    End Function
 
 End Module

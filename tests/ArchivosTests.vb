@@ -1,0 +1,60 @@
+''' <summary>Files dialog (Form_configArchivos): backgrounds and point files.</summary>
+Public Class ArchivosTests
+
+    Private Shared ReadOnly Carpeta As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "nc_archivos_" & Guid.NewGuid().ToString("N"))).FullName
+
+    ''' <summary>A DXF with a LINE, a three-vertex LWPOLYLINE and a TEXT, in that order.</summary>
+    Friend Shared Function Dxf() As String
+        Dim ruta = Path.Combine(Carpeta, "plano.dxf")
+        File.WriteAllText(ruta, String.Join(vbCrLf, "0", "SECTION", "2", "ENTITIES",
+            "0", "LINE", "8", "L1", "62", "1", "10", "1000", "20", "2000", "11", "1100", "21", "2050",
+            "0", "LWPOLYLINE", "8", "L2", "62", "3", "90", "3", "70", "0", "10", "1000", "20", "2050", "10", "1050", "20", "2050", "10", "1100", "20", "2000",
+            "0", "TEXT", "8", "L3", "10", "1010", "20", "2040", "1", "12.5",
+            "0", "ENDSEC", "0", "EOF") & vbCrLf)
+        Return ruta
+    End Function
+
+    <Fact>
+    Public Sub CargaFondoPuntosYCreaFicheroGPS()
+        Dim f = Programa.Iniciar(True)
+        Dim asc = Path.Combine(Carpeta, "replanteo.asc")
+        File.WriteAllText(asc, "P1,1020,2010,5.5,EJE" & vbCrLf & "P2,1080,2040,6" & vbCrLf)
+        Dim gps = Path.Combine(Carpeta, "nuevo.gps")
+        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        ElegirFichero(Sub() d.eligeFondo1.PerformClick(), Dxf())
+        ElegirFichero(Sub() d.eligePuntosReplanteo.PerformClick(), asc)
+        ElegirFichero(Sub() d.eligePuntosGPS.PerformClick(), gps)
+        Responder(1)
+        Esperar(Function() File.Exists(gps))
+        EnUI(Sub() d.Button_Aceptar.PerformClick())
+        Esperar(Function() Not d.Visible)
+
+        Dim lineas = File.ReadAllLines(gps)
+        Assert.StartsWith("# VERSION,", lineas(0))
+        Assert.StartsWith("# MODE,", lineas(1))
+        Assert.True(EnUI(Function() f.tlp5checkFondo1.Enabled And f.tlp5checkPuntsReplanteo.Enabled And f.tlp5checkPuntsGPS.Enabled))
+        Assert.Equal(New String() {"recta", "recta", "recta", "texto"}, alist1.Cast(Of regisfondo).Select(Function(r) r.ftipo).ToArray())
+        Assert.Equal("12.5", alist1.Cast(Of regisfondo).Last().ftexto)
+        Assert.Equal(2, alist3.Count)
+        Assert.True(Pintado(f, 1050, 2025))
+        Assert.True(Pintado(f, 1075, 2025))
+        Assert.True(Pintado(f, 1010, 2040, 10))
+        Assert.True(Pintado(f, 1080, 2040))
+    End Sub
+
+    <Fact>
+    Public Sub RechazaFicheroGPSConCabeceraErronea()
+        Dim f = Programa.Iniciar(True)
+        Dim gps = Path.Combine(Carpeta, "malo.gps")
+        File.WriteAllText(gps, "# MODE, 1" & vbCrLf & "# VERSION,1.0" & vbCrLf & "A1,1000,2000,3" & vbCrLf)
+        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        ElegirFichero(Sub() d.eligePuntosGPS.PerformClick(), gps)
+        Abrir(Of FormMsgBox)(Sub() d.Button_Aceptar.PerformClick())
+        Responder(1)
+        Esperar(Function() Not d.Visible)
+        Assert.False(puntosGPScargado)
+        Assert.Equal(0, alist4.Count)
+        Assert.False(EnUI(Function() f.tlp5checkPuntsGPS.Enabled))
+    End Sub
+
+End Class
