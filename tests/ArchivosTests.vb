@@ -14,6 +14,15 @@ Public Class ArchivosTests
         Return ruta
     End Function
 
+    ''' <summary>Loads the DXF of Dxf() and, when given, a stake-out points file through the dialog.</summary>
+    Friend Shared Sub Cargar(ByVal f As Form1, Optional ByVal asc As String = Nothing)
+        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        ElegirFichero(Sub() d.eligeFondo1.PerformClick(), Dxf())
+        If asc IsNot Nothing Then ElegirFichero(Sub() d.eligePuntosReplanteo.PerformClick(), asc)
+        EnUI(Sub() d.Button_Aceptar.PerformClick())
+        Esperar(Function() Not d.Visible)
+    End Sub
+
     <Fact>
     Public Sub CargaFondoPuntosYCreaFicheroGPS()
         Dim f = Programa.Iniciar(True)

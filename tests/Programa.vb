@@ -51,8 +51,7 @@ Public Module Programa
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     ' As in a fresh run, nothing is drawn until the new form's Load allows it.
-                     PuedeDibujaFondo = False
+                     EstadoInicial()
                      Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
@@ -116,11 +115,15 @@ Public Module Programa
                     d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
                     Return d IsNot Nothing
                 End Function)
-        EnUI(Sub()
-                 Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
-                 nombre.Text = ruta
-                 d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
-             End Sub)
+        ' The dialog may still be filling itself in when it shows, so the name is written again
+        ' until the button closes it.
+        Esperar(Function()
+                    If Not d.Visible Then Return True
+                    Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
+                    nombre.Text = ruta
+                    d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
+                    Return Not d.Visible
+                End Function)
     End Sub
 
     ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
@@ -148,5 +151,44 @@ Public Module Programa
                         Return False
                     End Function)
     End Function
+
+    ''' <summary>Runs xdotool on the test display with the given arguments and waits for it.</summary>
+    Public Sub Xdotool(ByVal argumentos As String)
+        Using p = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The screen point of pixel (px, py) of control c. When that point is off the screen, the form
+    ''' is first moved so that it lies in the middle of the screen.
+    ''' </summary>
+    Public Function EnPantalla(ByVal c As Control, ByVal px As Integer, ByVal py As Integer) As Point
+        Return EnUI(Function()
+                        Dim pantalla = Screen.PrimaryScreen.Bounds
+                        Dim p = c.PointToScreen(New Point(px, py))
+                        pantalla.Inflate(-20, -20)
+                        If Not pantalla.Contains(p) Then
+                            Dim f = c.FindForm()
+                            f.WindowState = FormWindowState.Normal
+                            f.Location = New Point(f.Left + pantalla.Left + pantalla.Width \ 2 - p.X, f.Top + pantalla.Top + pantalla.Height \ 2 - p.Y)
+                            Application.DoEvents()
+                            p = c.PointToScreen(New Point(px, py))
+                        End If
+                        Return p
+                    End Function)
+    End Function
+
+    ''' <summary>
+    ''' The drawing state a fresh run starts with: nothing loaded, no view, no tool, no rotation, and
+    ''' nothing drawn until the new form's Load allows it.
+    ''' </summary>
+    Private Sub EstadoInicial()
+        PuedeDibujaFondo = False
+        fondo1cargado = False : fondo2cargado = False : puntosGPScargado = False : puntosReplanteocargado = False
+        alist1.Clear() : alist2.Clear() : alist3.Clear() : alist4.Clear()
+        xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0 : escala = 0 : zoom = 0 : accion = 0 : accionmom = 0
+        angulogiroRad = 0 : incrementgiro = 0 : centradoGPSactivo = False
+    End Sub
 
 End Module
