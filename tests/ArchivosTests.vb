@@ -14,6 +14,13 @@ Public Class ArchivosTests
         Return ruta
     End Function
 
+    ''' <summary>A stake-out points file: P1 (1020, 2030) with a code and P2 (1080, 2010), off the DXF's lines.</summary>
+    Friend Shared Function Replanteo() As String
+        Dim ruta = Path.Combine(Carpeta, "replanteo.asc")
+        File.WriteAllText(ruta, "P1,1020,2030,5.5,EJE" & vbCrLf & "P2,1080,2010,6" & vbCrLf)
+        Return ruta
+    End Function
+
     ''' <summary>Loads the DXF of Dxf() and, when given, a stake-out points file through the dialog.</summary>
     Friend Shared Sub Cargar(ByVal f As Form1, Optional ByVal asc As String = Nothing)
         Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
@@ -26,8 +33,7 @@ Public Class ArchivosTests
     <Fact>
     Public Sub CargaFondoPuntosYCreaFicheroGPS()
         Dim f = Programa.Iniciar(True)
-        Dim asc = Path.Combine(Carpeta, "replanteo.asc")
-        File.WriteAllText(asc, "P1,1020,2010,5.5,EJE" & vbCrLf & "P2,1080,2040,6" & vbCrLf)
+        Dim asc = Replanteo()
         Dim gps = Path.Combine(Carpeta, "nuevo.gps")
         Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
         ElegirFichero(Sub() d.eligeFondo1.PerformClick(), Dxf())
@@ -47,8 +53,7 @@ Public Class ArchivosTests
         Assert.Equal(2, alist3.Count)
         Assert.True(Pintado(f, 1050, 2025))
         Assert.True(Pintado(f, 1075, 2025))
-        Assert.True(Pintado(f, 1010, 2040, 10))
-        Assert.True(Pintado(f, 1080, 2040))
+        Assert.True(Pintado(f, 1080, 2010))
     End Sub
 
     <Fact>

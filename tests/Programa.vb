@@ -145,7 +145,8 @@ Public Module Programa
                         Dim fondo = f.ventaplan.BackColor.ToArgb()
                         For i = Math.Max(0, CInt(px) - lado) To Math.Min(bmp.Width - 1, CInt(px) + lado)
                             For j = Math.Max(0, CInt(py) - lado) To Math.Min(bmp.Height - 1, CInt(py) + lado)
-                                If bmp.GetPixel(i, j).ToArgb() <> fondo Then Return True
+                                Dim c = bmp.GetPixel(i, j)
+                                If c.A <> 0 And c.ToArgb() <> fondo Then Return True
                             Next
                         Next
                         Return False
