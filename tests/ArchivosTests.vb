@@ -71,4 +71,17 @@ Public Class ArchivosTests
         Assert.False(EnUI(Function() f.tlp5checkPuntsGPS.Enabled))
     End Sub
 
+    <Fact>
+    Public Sub PolylineSinGrupo70GuardaSuUltimoTramo()
+        Programa.Iniciar()
+        Dim ruta = Path.Combine(Carpeta, "polilinea.dxf")
+        Dim vertice = Function(x As String, y As String) {"0", "VERTEX", "8", "L4", "10", x, "20", y, "30", "0"}
+        File.WriteAllText(ruta, String.Join(vbCrLf, {"0", "SECTION", "2", "ENTITIES", "0", "POLYLINE", "8", "L4", "66", "1", "10", "0", "20", "0", "30", "0"}.
+            Concat(vertice("0", "0")).Concat(vertice("10", "0")).Concat(vertice("10", "10")).
+            Concat({"0", "SEQEND", "0", "ENDSEC", "0", "EOF"})) & vbCrLf)
+        Dim lista As New ArrayList, capas(10) As String, n As Integer
+        EnUI(Sub() cargar_fondoDXF_matcapas(ruta, lista, n, capas))
+        Assert.Equal({(0.0, 0.0, 10.0, 0.0), (10.0, 0.0, 10.0, 10.0)}, lista.Cast(Of regisfondo).Select(Function(r) (r.fx1, r.fy1, r.fx2, r.fy2)))
+    End Sub
+
 End Class
