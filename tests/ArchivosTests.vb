@@ -47,13 +47,13 @@ Public Class ArchivosTests
         Dim lineas = File.ReadAllLines(gps)
         Assert.StartsWith("# VERSION,", lineas(0))
         Assert.StartsWith("# MODE,", lineas(1))
-        Assert.True(EnUI(Function() f.tlp5checkFondo1.Enabled And f.tlp5checkPuntsReplanteo.Enabled And f.tlp5checkPuntsGPS.Enabled))
+        Assert.True(EnUI(Function() f.tlp5checkFondo1.Enabled And f.tlp5checkPuntsReplanteo.Enabled And f.tlp5checkPuntsGPS.Enabled), "casillas")
         Assert.Equal(New String() {"recta", "recta", "recta", "texto"}, alist1.Cast(Of regisfondo).Select(Function(r) r.ftipo).ToArray())
         Assert.Equal("12.5", alist1.Cast(Of regisfondo).Last().ftexto)
         Assert.Equal(2, alist3.Count)
-        Assert.True(Pintado(f, 1050, 2025))
-        Assert.True(Pintado(f, 1075, 2025))
-        Assert.True(Pintado(f, 1080, 2010))
+        Assert.True(Pintado(f, 1050, 2025), "linea")
+        Assert.True(Pintado(f, 1075, 2025), "polilinea")
+        Assert.True(Pintado(f, 1080, 2010), "punto")
     End Sub
 
     <Fact>

@@ -19,8 +19,17 @@ Public Class PlanoTests
     ''' </summary>
     Friend Shared Function Mover(ByVal f As Form1, ByVal x As Double, ByVal y As Double) As Point
         Dim p = Punto(f, x, y)
-        Xdotool($"mousemove {p.X + 1} {p.Y} mousemove {p.X} {p.Y}")
-        Esperar(Function() Math.Abs(coordenadax - x) < 2 / escala And Math.Abs(coordenaday - y) < 2 / escala)
+        Dim visto = Function() Math.Abs(coordenadax - x) < 2 / escala And Math.Abs(coordenaday - y) < 2 / escala
+        ' The pointer comes from a few pixels away, and again if the plan missed the move.
+        For intento = 1 To 4
+            Xdotool($"mousemove {p.X + 10} {p.Y + 10} sleep 0.1 mousemove {p.X} {p.Y}")
+            Try
+                Esperar(visto, 3)
+                Return p
+            Catch ex As TimeoutException
+            End Try
+        Next
+        Esperar(visto, 1)
         Return p
     End Function
 

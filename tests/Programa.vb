@@ -189,6 +189,7 @@ Public Module Programa
         fondo1cargado = False : fondo2cargado = False : puntosGPScargado = False : puntosReplanteocargado = False
         alist1.Clear() : alist2.Clear() : alist3.Clear() : alist4.Clear()
         xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0 : escala = 0 : zoom = 0 : accion = 0 : accionmom = 0
+        coordenadaX_UTM = 0 : coordenadaY_UTM = 0
         angulogiroRad = 0 : incrementgiro = 0 : centradoGPSactivo = False
     End Sub
 
