@@ -128,8 +128,11 @@ Public Module Programa
 
     ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
     Public Sub Responder(ByVal n As Integer)
-        Dim m = Abrir(Of FormMsgBox)(Sub()
-                                       End Sub)
+        Dim m As FormMsgBox = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(x) x.Visible)
+                    Return m IsNot Nothing
+                End Function)
         EnUI(Sub() CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick())
     End Sub
 
