@@ -51,8 +51,7 @@ Public Module Programa
                  End Sub)
             Restaurar()
             EnUI(Sub()
-                     ' As when the program starts: a new form's first resize must not draw yet.
-                     PuedeDibujaFondo = False
+                     EstadoInicial()
                      Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
@@ -118,7 +117,7 @@ Public Module Programa
         Restaurar()
         preparar()
         EnUI(Sub()
-                 PuedeDibujaFondo = False
+                 EstadoInicial()
                  Dim app As New Global.Neptune_Crane.My.MyApplication
                  app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                  principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
@@ -154,6 +153,98 @@ Public Module Programa
                         Return m.frase
                     End Function)
     End Function
+
+    ''' <summary>
+    ''' Starts accion on the UI thread without waiting, as a click that opens a file dialog, then
+    ''' answers that dialog: writes ruta as the file name and presses its Open/Save button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
+        ancla.BeginInvoke(accion)
+        Dim d As Form = Nothing
+        Esperar(Function()
+                    d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                    Return d IsNot Nothing
+                End Function)
+        ' The dialog may still be filling itself in when it shows, so the name is written again
+        ' until the button closes it.
+        Esperar(Function()
+                    If Not d.Visible Then Return True
+                    Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
+                    nombre.Text = ruta
+                    d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
+                    Return Not d.Visible
+                End Function)
+    End Sub
+
+    ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
+    Public Sub Responder(ByVal n As Integer)
+        Dim m As FormMsgBox = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(x) x.Visible)
+                    Return m IsNot Nothing
+                End Function)
+        EnUI(Sub() CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Whether anything other than the background is drawn on the plan within lado pixels of the
+    ''' world point (x, y).
+    ''' </summary>
+    Public Function Pintado(ByVal f As Form1, ByVal x As Double, ByVal y As Double, Optional ByVal lado As Integer = 1) As Boolean
+        Return EnUI(Function()
+                        Dim px, py As Double
+                        conversion_coordenadas(x, y, px, py)
+                        Dim bmp = CType(f.ventaplan.Image, Bitmap)
+                        Dim fondo = f.ventaplan.BackColor.ToArgb()
+                        For i = Math.Max(0, CInt(px) - lado) To Math.Min(bmp.Width - 1, CInt(px) + lado)
+                            For j = Math.Max(0, CInt(py) - lado) To Math.Min(bmp.Height - 1, CInt(py) + lado)
+                                Dim c = bmp.GetPixel(i, j)
+                                If c.A <> 0 And c.ToArgb() <> fondo Then Return True
+                            Next
+                        Next
+                        Return False
+                    End Function)
+    End Function
+
+    ''' <summary>Runs xdotool on the test display with the given arguments and waits for it.</summary>
+    Public Sub Xdotool(ByVal argumentos As String)
+        Using p = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The screen point of pixel (px, py) of control c. When that point is off the screen, the form
+    ''' is first moved so that it lies in the middle of the screen.
+    ''' </summary>
+    Public Function EnPantalla(ByVal c As Control, ByVal px As Integer, ByVal py As Integer) As Point
+        Return EnUI(Function()
+                        Dim pantalla = Screen.PrimaryScreen.Bounds
+                        Dim p = c.PointToScreen(New Point(px, py))
+                        pantalla.Inflate(-20, -20)
+                        If Not pantalla.Contains(p) Then
+                            Dim f = c.FindForm()
+                            f.WindowState = FormWindowState.Normal
+                            f.Location = New Point(f.Left + pantalla.Left + pantalla.Width \ 2 - p.X, f.Top + pantalla.Top + pantalla.Height \ 2 - p.Y)
+                            Application.DoEvents()
+                            p = c.PointToScreen(New Point(px, py))
+                        End If
+                        Return p
+                    End Function)
+    End Function
+
+    ''' <summary>
+    ''' The drawing state a fresh run starts with: nothing loaded, no view, no tool, no rotation, and
+    ''' nothing drawn until the new form's Load allows it.
+    ''' </summary>
+    Private Sub EstadoInicial()
+        PuedeDibujaFondo = False
+        fondo1cargado = False : fondo2cargado = False : puntosGPScargado = False : puntosReplanteocargado = False
+        alist1.Clear() : alist2.Clear() : alist3.Clear() : alist4.Clear()
+        xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0 : escala = 0 : zoom = 0 : accion = 0 : accionmom = 0
+        coordenadaX_UTM = 0 : coordenadaY_UTM = 0
+        angulogiroRad = 0 : incrementgiro = 0 : centradoGPSactivo = False
+    End Sub
 
     ''' <summary>
     ''' Waits for a MsgBox (under Mono a MessageBoxForm), answers it with respuesta as its buttons do
