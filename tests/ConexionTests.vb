@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text.RegularExpressions
 
-''' <summary>Connect and disconnect (F1): simulation replay, refusal, and receivers over TCP and serial.</summary>
+''' <summary>Connect and disconnect (F1): simulation replay, and receivers over TCP and serial (tried from cEquipo.Conectar, behind the licence check).</summary>
 Public Class ConexionTests
     Implements IDisposable
 
@@ -53,20 +53,6 @@ Public Class ConexionTests
                  Assert.False(f.Timer1.Enabled)
                  Assert.False(f.ToolStripLabel_GPS1.Visible)
                  Assert.Equal("--", f.tlp3_valX.Text.Trim())
-             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SinSimulacionF1AvisaQueSoloHaySimulacionYNoConecta()
-        Dim f = Iniciar(True)
-        Dim texto As String = Nothing
-        Dim aviso = AbrirMsgBox(Sub() Tecla(f, Keys.F1), texto)
-        Assert.Equal(leeretiqueta("Form1", "frase36") & vbCrLf & leeretiqueta("Form1", "frase37"), texto)
-        EnUI(Sub() aviso.Close())
-        EnUI(Sub()
-                 Assert.False(f.Timer1.Enabled)
-                 Assert.False(f.ToolStripLabel_GPS1.Visible)
-                 Assert.False(f.ToolguardarpuntoGPS.Enabled)
              End Sub)
     End Sub
 

@@ -50,11 +50,10 @@ Public Module Programa
                          CType(principal, Form1).Timer1.Enabled = False
                          principal.Close()
                      End If
-                     ' As at a fresh start, nothing is drawn until Form1_Load allows it.
-                     PuedeDibujaFondo = False
                  End Sub)
             Restaurar()
             EnUI(Sub()
+                     EstadoInicial()
                      Dim app As New Global.Neptune_Crane.My.MyApplication
                      app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
                      principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
@@ -107,41 +106,169 @@ Public Module Programa
         Loop
     End Sub
 
+    ''' <summary>
+    ''' As Iniciar(True), but preparar runs after the shipped files are put back and before the
+    ''' program starts, so the fresh main form reads the data files as preparar leaves them.
+    ''' </summary>
+    Public Function IniciarTras(ByVal preparar As Action) As Form1
+        Iniciar()
+        EnUI(Sub()
+                 CType(principal, Form1).Timer1.Enabled = False
+                 principal.Close()
+             End Sub)
+        Restaurar()
+        preparar()
+        EnUI(Sub()
+                 EstadoInicial()
+                 Dim app As New Global.Neptune_Crane.My.MyApplication
+                 app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+                 principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
+                 principal.Show()
+             End Sub)
+        Esperar(Function() principal.Visible)
+        Return principal
+    End Function
+
+    ''' <summary>
+    ''' Answers the open or save dialog that accion shows as a user does: types nombre into the
+    ''' dialog's own name box and presses its OK button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal dialogo As FileDialog, ByVal accion As Action, ByVal nombre As String)
+        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo)
+        ancla.BeginInvoke(accion)
+        Esperar(Function() CType(campo("form"), Form).Visible)
+        EnUI(Sub()
+                 CType(campo("fileNameComboBox"), ComboBox).Text = nombre
+                 CType(campo("openSaveButton"), Button).PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>Waits for the program's own message box, presses its first button and returns its text.</summary>
+    Public Function CerrarMensaje() As String
+        Dim m As FormMsgBox = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(f) f.Visible)
+                    Return m IsNot Nothing
+                End Function)
+        Return EnUI(Function()
+                        m.boton1.PerformClick()
+                        Return m.frase
+                    End Function)
+    End Function
+
+    ''' <summary>
+    ''' Starts accion on the UI thread without waiting, as a click that opens a file dialog, then
+    ''' answers that dialog: writes ruta as the file name and presses its Open/Save button.
+    ''' </summary>
+    Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
+        ancla.BeginInvoke(accion)
+        Dim d As Form = Nothing
+        Esperar(Function()
+                    d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                    Return d IsNot Nothing
+                End Function)
+        ' The dialog may still be filling itself in when it shows, so the name is written again
+        ' until the button closes it.
+        Esperar(Function()
+                    If Not d.Visible Then Return True
+                    Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
+                    nombre.Text = ruta
+                    d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
+                    Return Not d.Visible
+                End Function)
+    End Sub
+
+    ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
+    Public Sub Responder(ByVal n As Integer)
+        Dim m As FormMsgBox = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(x) x.Visible)
+                    Return m IsNot Nothing
+                End Function)
+        EnUI(Sub() CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Whether anything other than the background is drawn on the plan within lado pixels of the
+    ''' world point (x, y).
+    ''' </summary>
+    Public Function Pintado(ByVal f As Form1, ByVal x As Double, ByVal y As Double, Optional ByVal lado As Integer = 1) As Boolean
+        Return EnUI(Function()
+                        Dim px, py As Double
+                        conversion_coordenadas(x, y, px, py)
+                        Dim bmp = CType(f.ventaplan.Image, Bitmap)
+                        Dim fondo = f.ventaplan.BackColor.ToArgb()
+                        For i = Math.Max(0, CInt(px) - lado) To Math.Min(bmp.Width - 1, CInt(px) + lado)
+                            For j = Math.Max(0, CInt(py) - lado) To Math.Min(bmp.Height - 1, CInt(py) + lado)
+                                Dim c = bmp.GetPixel(i, j)
+                                If c.A <> 0 And c.ToArgb() <> fondo Then Return True
+                            Next
+                        Next
+                        Return False
+                    End Function)
+    End Function
+
+    ''' <summary>Runs xdotool on the test display with the given arguments and waits for it.</summary>
+    Public Sub Xdotool(ByVal argumentos As String)
+        Using p = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The screen point of pixel (px, py) of control c. When that point is off the screen, the form
+    ''' is first moved so that it lies in the middle of the screen.
+    ''' </summary>
+    Public Function EnPantalla(ByVal c As Control, ByVal px As Integer, ByVal py As Integer) As Point
+        Return EnUI(Function()
+                        Dim pantalla = Screen.PrimaryScreen.Bounds
+                        Dim p = c.PointToScreen(New Point(px, py))
+                        pantalla.Inflate(-20, -20)
+                        If Not pantalla.Contains(p) Then
+                            Dim f = c.FindForm()
+                            f.WindowState = FormWindowState.Normal
+                            f.Location = New Point(f.Left + pantalla.Left + pantalla.Width \ 2 - p.X, f.Top + pantalla.Top + pantalla.Height \ 2 - p.Y)
+                            Application.DoEvents()
+                            p = c.PointToScreen(New Point(px, py))
+                        End If
+                        Return p
+                    End Function)
+    End Function
+
+    ''' <summary>
+    ''' The drawing state a fresh run starts with: nothing loaded, no view, no tool, no rotation, and
+    ''' nothing drawn until the new form's Load allows it.
+    ''' </summary>
+    Private Sub EstadoInicial()
+        PuedeDibujaFondo = False
+        fondo1cargado = False : fondo2cargado = False : puntosGPScargado = False : puntosReplanteocargado = False
+        alist1.Clear() : alist2.Clear() : alist3.Clear() : alist4.Clear()
+        xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0 : escala = 0 : zoom = 0 : accion = 0 : accionmom = 0
+        coordenadaX_UTM = 0 : coordenadaY_UTM = 0
+        angulogiroRad = 0 : incrementgiro = 0 : centradoGPSactivo = False
+    End Sub
+
+    ''' <summary>
+    ''' Waits for a MsgBox (under Mono a MessageBoxForm), answers it with respuesta as its buttons do
+    ''' and returns the message text.
+    ''' </summary>
+    Public Function CerrarMsgBox(Optional ByVal respuesta As DialogResult = DialogResult.OK) As String
+        Dim m As Form = Nothing
+        Esperar(Function()
+                    m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+                    Return m IsNot Nothing
+                End Function)
+        Return EnUI(Function()
+                        Dim texto = CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m))
+                        m.DialogResult = respuesta
+                        Return texto
+                    End Function)
+    End Function
+
     ''' <summary>Presses a key on form f as the keyboard does (its KeyDown). Run it on the UI thread.</summary>
     Public Sub Tecla(ByVal f As Form, ByVal k As Keys)
         f.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {New KeyEventArgs(k)})
     End Sub
-
-    ''' <summary>
-    ''' Answers the open or save file dialog that accion shows: writes ruta in its file name box and
-    ''' presses its accept button; returns once it has closed.
-    ''' </summary>
-    Public Sub ElegirFichero(ByVal accion As Action, ByVal ruta As String)
-        Dim d As Form = Abrir(Of Form)(accion, Function(f) f.GetType().DeclaringType Is GetType(CommonDialog))
-        EnUI(Sub()
-                 d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = ruta
-                 CType(d.AcceptButton, Button).PerformClick()
-             End Sub)
-        Esperar(Function() Not d.Visible)
-    End Sub
-
-    ''' <summary>The message box (MsgBox) that accion shows, once it shows, with its message text.</summary>
-    Public Function AbrirMsgBox(ByVal accion As Action, ByRef texto As String) As Form
-        Dim d As Form = Abrir(Of Form)(accion, Function(f) f.GetType().Name = "MessageBoxForm")
-        texto = EnUI(Function() CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)))
-        Return d
-    End Function
-
-    ''' <summary>As Abrir, for the first shown form of type T that also meets cual.</summary>
-    Public Function Abrir(Of T As Form)(ByVal accion As Action, ByVal cual As Func(Of T, Boolean)) As T
-        ancla.BeginInvoke(accion)
-        Dim dialogo As T = Nothing
-        Esperar(Function()
-                    dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso cual(f))
-                    Return dialogo IsNot Nothing
-                End Function)
-        Return dialogo
-    End Function
 
     ''' <summary>Stops the main form's timer, so that a test that connected leaves nothing ticking (Mono hangs at exit otherwise).</summary>
     Public Sub PararTimer()

@@ -27,16 +27,15 @@ Public Class PuntosGPSTests
         ConexionTests.ConectarSimulacion(f, ConexionTests.LogDePrueba(),
                                          Sub(d)
                                              ElegirFichero(Sub() d.eligePuntosGPS.PerformClick(), gps)
-                                             Dim crear = Abrir(Of FormMsgBox)(Sub() Return)
+                                             Responder(1)
                                              EnUI(Sub()
-                                                      crear.boton1.PerformClick()
                                                       oProyecto.grua_Modalidad = enumCraneMode.pluma
                                                       oProyecto.geo_checkConstante = 1
                                                       oProyecto.geo_Constante = -49.8
                                                   End Sub)
                                          End Sub)
         ' Centred on the receiver (F8), the plan shows where the point goes.
-        EnUI(Sub() If Not centradoGPSactivo Then Tecla(f, Keys.F8))
+        EnUI(Sub() Tecla(f, Keys.F8))
         Esperar(Function()
                     Dim px, py As Double
                     conversion_coordenadas(430887.46, 4581826.75, px, py)
