@@ -14,8 +14,8 @@ Public Class ConfiguracionTests
         ini.IniWrite(cfg, "Grua", "grua_Modalidad", "1")
         ini.IniWrite(cfg, "Graficos", "orientacion_valorfijo", "45")
         Try
-            ElegirFichero(f.dialogoimport, Sub() f.ImportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
-            Assert.Equal(CStr(leeretiqueta("Form1", "frase2")), CerrarMensaje())
+            ElegirFichero(Sub() f.ImportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
+            Assert.Equal(CStr(leeretiqueta("Form1", "frase2")), Responder())
             Assert.Equal("1", ini.IniGet(ajustes, "Grua", "grua_Modalidad", ""))
             Assert.Equal(0.0F, EnUI(Function() f.TableLayout1.RowStyles(5).Height))
             Assert.Equal("45", EnUI(Function() f.Angrota.Text))
@@ -32,9 +32,9 @@ Public Class ConfiguracionTests
         Dim cfg = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".cfg")
         File.WriteAllText(cfg, "[Config]" & vbCrLf & "programa=otro" & vbCrLf & "[Grua]" & vbCrLf & "grua_Modalidad=1" & vbCrLf)
         Try
-            ElegirFichero(f.dialogoimport, Sub() f.ImportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
+            ElegirFichero(Sub() f.ImportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
             Assert.NotEqual("", CStr(leeretiqueta("Form1", "frase3")))
-            Assert.Equal(CStr(leeretiqueta("Form1", "frase3")), CerrarMensaje())
+            Assert.Equal(CStr(leeretiqueta("Form1", "frase3")), Responder())
             Assert.Equal(antes, File.ReadAllBytes(ajustes))
             Assert.Equal(24.0F, EnUI(Function() f.TableLayout1.RowStyles(5).Height))
         Finally
@@ -48,8 +48,8 @@ Public Class ConfiguracionTests
         Try
             Dim f = InicioTests.IniciarConFicheros(destino)
             Dim cfg = Path.Combine(destino, "obra.cfg")
-            ElegirFichero(f.dialogoexport, Sub() f.ExportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
-            Assert.Equal(CStr(leeretiqueta("Form1", "frase5")), CerrarMensaje())
+            ElegirFichero(Sub() f.ExportarConfiguraciónToolStripMenuItem.PerformClick(), cfg)
+            Assert.Equal(CStr(leeretiqueta("Form1", "frase5")), Responder())
             Dim ini As New CIniArray
             Assert.Equal("movimiento_Bloques", ini.IniGet(cfg, "Config", "programa", ""))
             Assert.Equal(Path.Combine(destino, "vertidos.gps"), ini.IniGet(cfg, "Ficheros", "ultimoFich_puntosGPS", ""))

@@ -19,7 +19,7 @@ Public Class InformeTests
             "R1,101.000,201.000,4.000,01/02/2024,10:01:00,3,10,41.2,2.2,51.0,0,0,0,0,0,45.000,255,2.000,1.000,2,R,A7,0.100,0.200,0.300",
             "X1,104.000,204.000,7.000,01/02/2024,10:03:00,1,5,41.4,2.4,53.0,0,0,0,0,0,0.000,255,2.000,1.000,1,X,,0,0,0",
             "P2,102.000,202.000,5.000,01/02/2024,10:02:00,2,9,41.3,2.3,52.0,0,0,0,0,0,0.000,255,2.000,1.000,1,P,,0,0,0"})
-        f = IniciarTras(Sub() Call New CIniArray().IniWrite(Path.Combine(Programa.Carpeta, "BlocsCFG.ini"), "Ficheros", "ultimoFich_puntosGPS", gps))
+        f = Iniciar(True, Sub() Call New CIniArray().IniWrite(Path.Combine(Programa.Carpeta, "BlocsCFG.ini"), "Ficheros", "ultimoFich_puntosGPS", gps))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -40,7 +40,7 @@ Public Class InformeTests
         Dim inf = AbrirInforme()
         EnUI(Sub() inf.comboFormatInforme.SelectedIndex = formato)
         Dim fichero = Path.Combine(carpeta, nombre)
-        ElegirFichero(inf.dialogoInforme, Sub() inf.Button_generarInforme.PerformClick(), fichero)
+        ElegirFichero(Sub() inf.Button_generarInforme.PerformClick(), fichero)
         Assert.Equal(Texto("frase22"), CerrarMsgBox())
         Return File.ReadAllLines(fichero, Text.Encoding.GetEncoding(1252))
     End Function
@@ -102,9 +102,9 @@ Public Class InformeTests
             Dim inf = AbrirInforme()
             ' The name exists, so the save dialog first asks whether to replace it.
             Dim reemplazar = Threading.Tasks.Task.Run(Function() CerrarMsgBox())
-            ElegirFichero(inf.dialogoInforme, Sub() inf.Button_generarInforme.PerformClick(), fichero)
+            ElegirFichero(Sub() inf.Button_generarInforme.PerformClick(), fichero)
             reemplazar.Wait()
-            Assert.Equal(Texto("frase29"), CerrarMensaje())
+            Assert.Equal(Texto("frase29"), Responder())
             Assert.Equal(0L, abierto.Length)
         End Using
     End Sub

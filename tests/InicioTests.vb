@@ -6,7 +6,7 @@ Public Class InicioTests
     ''' last files used, and starts the program afresh.
     ''' </summary>
     Friend Shared Function IniciarConFicheros(ByVal destino As String) As Form1
-        Return IniciarTras(Sub()
+        Return Iniciar(True, Sub()
                                Dim gps = Path.Combine(destino, "vertidos.gps")
                                File.WriteAllText(gps, "# VERSION,1.0.22.0" & vbCrLf & "# MODE, 3" & vbCrLf & vbCrLf &
                                    "P1,432160.000,4585200.000,2.500,01/02/2024,10:00:00,4,12,41.4,2.1,50.0,4,11,41.4,2.1,50.0,0.000,-8323200,3.200,2.100,1,P,,0.000,0.000,0.000" & vbCrLf)

@@ -64,7 +64,7 @@ Public Class LicenciaTests
         Dim fichero = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".id")
         Try
             AbrirAmpliacion(Sub(amp)
-                                ElegirFichero(amp.dialogopeticionID, Sub() amp.eligeFichID.PerformClick(), fichero)
+                                ElegirFichero(Sub() amp.eligeFichID.PerformClick(), fichero)
                                 Esperar(Function() amp.nomfichID.Text = fichero)
                                 amp.BeginInvoke(New Action(Sub() amp.Button_GenerarFichero.PerformClick()))
                                 Assert.Equal(Texto("Amplia_licencias", "frase5") & fichero & Texto("Amplia_licencias", "frase6"), CerrarMsgBox())
@@ -83,7 +83,7 @@ Public Class LicenciaTests
         File.WriteAllLines(fichero, {"xxxxxxx-yyyyyyy-zzzzzzz-wwwwww1", "xyxyxyxy-yzyzyzyz-zxzxzxzx-wxwxwxw2"})
         Try
             AbrirAmpliacion(Sub(amp)
-                                ElegirFichero(amp.dialogoampliacionCLV, Sub() amp.eligeFichCLV.PerformClick(), fichero)
+                                ElegirFichero(Sub() amp.eligeFichCLV.PerformClick(), fichero)
                                 Esperar(Function() amp.TextCLV8.Text <> "")
                                 Assert.Equal("xxxxxxx yyyyyyy zzzzzzz wwwwww1 xyxyxyxy yzyzyzyz zxzxzxzx wxwxwxw2",
                                              EnUI(Function() String.Join(" ", amp.TextCLV1.Text, amp.TextCLV2.Text, amp.TextCLV3.Text, amp.TextCLV4.Text,

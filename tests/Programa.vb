@@ -22,9 +22,10 @@ Public Module Programa
 
     ''' <summary>
     ''' The main form, started as the program starts it. With nuevo, the shipped data files are
-    ''' put back and a fresh main form is made.
+    ''' put back and a fresh main form is made; preparar, if given, runs after that and before the
+    ''' program starts, so the fresh main form reads the data files as preparar leaves them.
     ''' </summary>
-    Public Function Iniciar(Optional ByVal nuevo As Boolean = False) As Form1
+    Public Function Iniciar(Optional ByVal nuevo As Boolean = False, Optional ByVal preparar As Action = Nothing) As Form1
         If hiloUI Is Nothing Then
             For Each f In New String() {"BlocsCFG.ini", "Forms_Informes.ini", "Idiomas/ES.ini"}
                 originales(f) = File.ReadAllBytes(Path.Combine(Carpeta, f))
@@ -52,6 +53,7 @@ Public Module Programa
                      End If
                  End Sub)
             Restaurar()
+            If preparar IsNot Nothing Then preparar()
             EnUI(Sub()
                      EstadoInicial()
                      Dim app As New Global.Neptune_Crane.My.MyApplication
@@ -107,56 +109,6 @@ Public Module Programa
     End Sub
 
     ''' <summary>
-    ''' As Iniciar(True), but preparar runs after the shipped files are put back and before the
-    ''' program starts, so the fresh main form reads the data files as preparar leaves them.
-    ''' </summary>
-    Public Function IniciarTras(ByVal preparar As Action) As Form1
-        Iniciar()
-        EnUI(Sub()
-                 CType(principal, Form1).Timer1.Enabled = False
-                 principal.Close()
-             End Sub)
-        Restaurar()
-        preparar()
-        EnUI(Sub()
-                 EstadoInicial()
-                 Dim app As New Global.Neptune_Crane.My.MyApplication
-                 app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-                 principal = app.GetType().GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(app)
-                 principal.Show()
-             End Sub)
-        Esperar(Function() principal.Visible)
-        Return principal
-    End Function
-
-    ''' <summary>
-    ''' Answers the open or save dialog that accion shows as a user does: types nombre into the
-    ''' dialog's own name box and presses its OK button.
-    ''' </summary>
-    Public Sub ElegirFichero(ByVal dialogo As FileDialog, ByVal accion As Action, ByVal nombre As String)
-        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo)
-        ancla.BeginInvoke(accion)
-        Esperar(Function() CType(campo("form"), Form).Visible)
-        EnUI(Sub()
-                 CType(campo("fileNameComboBox"), ComboBox).Text = nombre
-                 CType(campo("openSaveButton"), Button).PerformClick()
-             End Sub)
-    End Sub
-
-    ''' <summary>Waits for the program's own message box, presses its first button and returns its text.</summary>
-    Public Function CerrarMensaje() As String
-        Dim m As FormMsgBox = Nothing
-        Esperar(Function()
-                    m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(f) f.Visible)
-                    Return m IsNot Nothing
-                End Function)
-        Return EnUI(Function()
-                        m.boton1.PerformClick()
-                        Return m.frase
-                    End Function)
-    End Function
-
-    ''' <summary>
     ''' Starts accion on the UI thread without waiting, as a click that opens a file dialog, then
     ''' answers that dialog: writes ruta as the file name and presses its Open/Save button.
     ''' </summary>
@@ -178,15 +130,21 @@ Public Module Programa
                 End Function)
     End Sub
 
-    ''' <summary>Presses button number n (1..3) of the program's own message box once it shows.</summary>
-    Public Sub Responder(ByVal n As Integer)
+    ''' <summary>
+    ''' Presses button number n (1..3) of the program's own message box once it shows, and returns
+    ''' the message.
+    ''' </summary>
+    Public Function Responder(Optional ByVal n As Integer = 1) As String
         Dim m As FormMsgBox = Nothing
         Esperar(Function()
                     m = Application.OpenForms.OfType(Of FormMsgBox)().FirstOrDefault(Function(x) x.Visible)
                     Return m IsNot Nothing
                 End Function)
-        EnUI(Sub() CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick())
-    End Sub
+        Return EnUI(Function()
+                        CType(m.Controls.Find("boton" & n, True)(0), Button).PerformClick()
+                        Return m.frase
+                    End Function)
+    End Function
 
     ''' <summary>
     ''' Whether anything other than the background is drawn on the plan within lado pixels of the
