@@ -372,17 +372,18 @@ salir:
                 palabra1 = palabra
             End If
         Next
+        totlistaPaises = numpaisori
         If totmattabla > totmattablaori Then
-            numpaisori = numpaisori + 1
-            mat_listaPaises(numpaisori) = "---------------------------"
+            totlistaPaises = totlistaPaises + 1
+            mat_listaPaises(totlistaPaises) = "---------------------------"
         End If
         For i = totmattablaori + 1 To totmattabla
             palabra = Trim(mattabla(i, 1))
             For j = totmattablaori + 1 To i - 1
                 If palabra = Trim(mattabla(j, 1)) Then GoTo salir
             Next
-            numpaisori = numpaisori + 1
-            mat_listaPaises(numpaisori) = palabra
+            totlistaPaises = totlistaPaises + 1
+            mat_listaPaises(totlistaPaises) = palabra
 salir:
         Next
     End Sub
