@@ -22,11 +22,14 @@ Partial Class FormEditCalGeo
     End Sub
 
     Private Sub comboElipL_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboElipL.SelectedIndexChanged
-        ' Keeps the selection off index 200 by moving it to 199. The second event this raises sees
-        ' 199 and changes nothing.
-        If comboElipL.SelectedIndex = 200 Then
-            comboElipL.SelectedIndex = 199
+        ' Keeps the selection off the separator, which follows the built-in ellipsoids, by moving it
+        ' to the last built-in one. The second event this raises sees that index and changes nothing.
+        If comboElipL.SelectedIndex = totmattablaelipsoidesori Then
+            comboElipL.SelectedIndex = totmattablaelipsoidesori - 1
         End If
+        ' Under Mono a DropDownList combo raises no TextChanged when its selection changes, so the
+        ' lookup that comboElipL_TextChanged does runs here as well.
+        If AplicaOrigen = False Then buscarEnseñar_datosElipsoide()
     End Sub
 
     Private Sub comboElipL_TextChanged(sender As Object, e As EventArgs) Handles comboElipL.TextChanged

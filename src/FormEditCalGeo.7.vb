@@ -192,14 +192,15 @@ Partial Public Class FormEditCalGeo
         Dim n_elipsoides As Integer
         elipo_regis = New regisElipsoide
         elipso = comboElipL.SelectedIndex
-        ' Only list positions above 200 can be deleted. Lower positions get the warning in frase6,
-        ' and position 200 returns without any message.
-        If elipso < 200 Then
+        ' Only the user ellipsoids, listed after the built-in ones and the separator at index
+        ' totmattablaelipsoidesori, can be deleted. Built-in ones get the warning in frase6, and the
+        ' separator returns without any message.
+        If elipso < totmattablaelipsoidesori Then
             'aviso que no puede Elimnar
             MsgBox(frase6, MsgBoxStyle.Information, "Atención")
-        ElseIf elipso = 200 Then
+        ElseIf elipso = totmattablaelipsoidesori Then
             Exit Sub
-        ElseIf elipso > 200 Then
+        ElseIf elipso > totmattablaelipsoidesori Then
 
             n_elipsoides = MsgBox(frase7 + comboElipL.Text, vbYesNo, "Atención")
             If n_elipsoides = vbNo Then Exit Sub
@@ -269,7 +270,7 @@ Partial Public Class FormEditCalGeo
                     'actualizalista desp.
                     rut_llenarlista_elipsoides()
                     'se marca asi mismo para poder cambiarle el elipso
-                    comboElipL.SelectedIndex = 196
+                    comboElipL.SelectedIndex = totmattablaelipsoidesori - 1
                     MsgBox(frase8, MsgBoxStyle.Information, "Atención")
                     Return
 
