@@ -263,4 +263,16 @@ Public Module Programa
                     End Function)
     End Function
 
+    ''' <summary>
+    ''' Closes every open form but the main one, the last opened first, so that a test that stopped
+    ''' halfway leaves no dialog for the next one to find.
+    ''' </summary>
+    Public Sub CerrarDialogos()
+        EnUI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot principal).Reverse().ToList()
+                     f.Close()
+                 Next
+             End Sub)
+    End Sub
+
 End Module
