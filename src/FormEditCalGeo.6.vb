@@ -359,7 +359,7 @@ siguiente_linea:
                 FileGet(Interdes, Regis, nnn)
 
                 contar = contar + 1
-                mattablaelipsoides(contar, 1) = Regis.ecgElipsoide
+                mattablaelipsoides(contar, 1) = Trim(Regis.ecgElipsoide)
                 mattablaelipsoides(contar, 2) = Regis.ecgA
                 mattablaelipsoides(contar, 3) = Regis.ecgB
 
