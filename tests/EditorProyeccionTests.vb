@@ -25,7 +25,7 @@ Public Class EditorProyeccionTests
     ''' </summary>
     <Fact>
     Public Sub FilaOriginalSoloLecturaYFilaDeUsuarioSeGuarda()
-        Dim f = IniciarTras(AddressOf GeodesiaTests.PaisDeUsuario)
+        Dim f = Iniciar(True, AddressOf GeodesiaTests.PaisDeUsuario)
         Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
         Dim e = Abrir(Of FormEditCalGeo)(Sub() d.EditProyec.PerformClick())
         EnUI(Sub()
@@ -97,7 +97,7 @@ Public Class EditorProyeccionTests
     ''' </summary>
     <Fact>
     Public Sub ElipsoideSeAnadeYSeElimina()
-        Dim f = IniciarTras(AddressOf GeodesiaTests.PaisDeUsuario)
+        Dim f = Iniciar(True, AddressOf GeodesiaTests.PaisDeUsuario)
         Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
         EnUI(Sub() d.ComboPais.SelectedIndex = d.ComboPais.Items.Count - 1)
         Dim e = Abrir(Of FormEditCalGeo)(Sub() d.EditProyec.PerformClick())

@@ -54,33 +54,29 @@ Public Class GeodesiaTests
     <Fact>
     Public Sub OtraZonaSeGuardaYProyectaEnElla()
         Dim ini As New CIniArray, cfg = Path.Combine(Carpeta, "BlocsCFG.ini")
-        Try
-            Dim f = Iniciar(True)
-            Dim antes = ini.IniGet(cfg, "Geodesia", "geo_txtDatum", "")
-            Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
-            EnUI(Sub()
-                     Assert.Equal(antes, d.ComboDatum.Text)
-                     d.ComboDatum.SelectedIndex = 1
-                     d.Button_Cancelar.PerformClick()
-                 End Sub)
-            Assert.Equal(antes, ini.IniGet(cfg, "Geodesia", "geo_txtDatum", ""))
+        Dim f = Iniciar(True)
+        Dim antes = ini.IniGet(cfg, "Geodesia", "geo_txtDatum", "")
+        Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
+        EnUI(Sub()
+                 Assert.Equal(antes, d.ComboDatum.Text)
+                 d.ComboDatum.SelectedIndex = 1
+                 d.Button_Cancelar.PerformClick()
+             End Sub)
+        Assert.Equal(antes, ini.IniGet(cfg, "Geodesia", "geo_txtDatum", ""))
 
-            d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
-            Dim zona = EnUI(Function()
-                                Assert.Equal(antes, d.ComboDatum.Text)
-                                d.ComboDatum.SelectedIndex = 1
-                                d.Button_Aceptar.PerformClick()
-                                Return d.ComboDatum.Text
-                            End Function)
-            Assert.Equal("30 North/ETRS89", zona)
-            Assert.Equal(zona, ini.IniGet(cfg, "Geodesia", "geo_txtDatum", ""))
-            Assert.Equal("1", ini.IniGet(cfg, "Geodesia", "geo_Datum", ""))
-            Dim xy = Proyectar("4025.1234", "00342.5678")
-            Assert.Equal(439811.6978, xy(0), 0.001)
-            Assert.Equal(4474474.7134, xy(1), 0.001)
-        Finally
-            Iniciar(True)
-        End Try
+        d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
+        Dim zona = EnUI(Function()
+                            Assert.Equal(antes, d.ComboDatum.Text)
+                            d.ComboDatum.SelectedIndex = 1
+                            d.Button_Aceptar.PerformClick()
+                            Return d.ComboDatum.Text
+                        End Function)
+        Assert.Equal("30 North/ETRS89", zona)
+        Assert.Equal(zona, ini.IniGet(cfg, "Geodesia", "geo_txtDatum", ""))
+        Assert.Equal("1", ini.IniGet(cfg, "Geodesia", "geo_Datum", ""))
+        Dim xy = Proyectar("4025.1234", "00342.5678")
+        Assert.Equal(439811.6978, xy(0), 0.001)
+        Assert.Equal(4474474.7134, xy(1), 0.001)
     End Sub
 
     ''' <summary>With the shipped tables and settings (Spain, UTM 31 North), a fix near Barcelona.</summary>
@@ -112,26 +108,22 @@ Public Class GeodesiaTests
     ''' </summary>
     <Fact>
     Public Sub PaisDeUsuarioElegidoProyectaTrasReiniciar()
-        Try
-            Dim f = IniciarTras(AddressOf PaisDeUsuario)
-            Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
-            EnUI(Sub()
-                     d.ComboPais.SelectedIndex = d.ComboPais.Items.Count - 1
-                     Assert.Equal("Portugal", d.ComboPais.Text)
-                     d.Button_Aceptar.PerformClick()
-                 End Sub)
-            Dim ficheros = {"BlocsCFG.ini", "Geoides/Geodesica2.tab"}.ToDictionary(Function(n) n, Function(n) File.ReadAllBytes(Path.Combine(Carpeta, n)))
-            IniciarTras(Sub()
-                            For Each par In ficheros
-                                File.WriteAllBytes(Path.Combine(Carpeta, par.Key), par.Value)
-                            Next
-                        End Sub)
-            Dim xy = Proyectar("3842.5000", "00908.5000")
-            Assert.Equal(-87726.3328, xy(0), 0.001)
-            Assert.Equal(-106087.1216, xy(1), 0.001)
-        Finally
-            Iniciar(True)
-        End Try
+        Dim f = Iniciar(True, AddressOf PaisDeUsuario)
+        Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
+        EnUI(Sub()
+                 d.ComboPais.SelectedIndex = d.ComboPais.Items.Count - 1
+                 Assert.Equal("Portugal", d.ComboPais.Text)
+                 d.Button_Aceptar.PerformClick()
+             End Sub)
+        Dim ficheros = {"BlocsCFG.ini", "Geoides/Geodesica2.tab"}.ToDictionary(Function(n) n, Function(n) File.ReadAllBytes(Path.Combine(Carpeta, n)))
+        Iniciar(True, Sub()
+                        For Each par In ficheros
+                            File.WriteAllBytes(Path.Combine(Carpeta, par.Key), par.Value)
+                        Next
+                    End Sub)
+        Dim xy = Proyectar("3842.5000", "00908.5000")
+        Assert.Equal(-87726.3328, xy(0), 0.001)
+        Assert.Equal(-106087.1216, xy(1), 0.001)
     End Sub
 
 End Class
