@@ -15,7 +15,7 @@ Public Class GeodesiaTests
     ''' Projects a fix as Timer1 does: latitude and longitude are the GGA fields (ddmm.mmmm and
     ''' dddmm.mmmm) read with Val.
     ''' </summary>
-    Friend Shared Function Proyectar(ByVal latitudGGA As String, ByVal longitudGGA As String) As Double()
+    Private Shared Function Proyectar(ByVal latitudGGA As String, ByVal longitudGGA As String) As Double()
         Return EnUI(Function()
                         Dim x, y, h, z, nn As Double
                         calcular_Proyectadas(Val(longitudGGA), Val(latitudGGA), 50, 0, x, y, h, z, nn)
