@@ -233,4 +233,16 @@ Public Module Programa
         If principal IsNot Nothing Then EnUI(Sub() CType(principal, Form1).Timer1.Enabled = False)
     End Sub
 
+    ''' <summary>
+    ''' Closes every open form but the main one, the last opened first, so that a test that stopped
+    ''' halfway leaves no dialog for the next one to find.
+    ''' </summary>
+    Public Sub CerrarDialogos()
+        EnUI(Sub()
+                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot principal).Reverse().ToList()
+                     f.Close()
+                 Next
+             End Sub)
+    End Sub
+
 End Module
