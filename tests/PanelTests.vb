@@ -13,9 +13,9 @@ Public Class PanelTests
 
         ' The information panel folds to a strip and the plan widens; the strip unfolds it.
         EnUI(Sub() f.botonTLP1info.PerformClick())
-        Assert.Equal((False, True, 23, f.Width - 18 - 23), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.ventaplan.Width)))
+        Assert.Equal((False, True, 23, 0), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.Width - 18 - 23 - f.ventaplan.Width)))
         EnUI(Sub() f.reduccionInforma.PerformClick())
-        Assert.Equal((True, False, 170, f.Width - 18 - 170), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.ventaplan.Width)))
+        Assert.Equal((True, False, 170, 0), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.Width - 18 - 170 - f.ventaplan.Width)))
     End Sub
 
     <Fact>
