@@ -11,11 +11,12 @@ Public Class PanelTests
             Next
         Next
 
-        ' The information panel folds to a strip and the plan widens; the strip unfolds it.
+        ' The information panel folds to a strip and the plan widens; the strip unfolds it. The
+        ' window may still be settling to its maximized size, so the layout is waited for.
         EnUI(Sub() f.botonTLP1info.PerformClick())
-        Assert.Equal((False, True, 23, 0), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.Width - 18 - 23 - f.ventaplan.Width)))
+        Esperar(Function() Not f.TableLayout1.Visible AndAlso f.reduccionInforma.Visible AndAlso f.ventaplan.Left = 23 AndAlso f.ventaplan.Width = f.Width - 18 - 23)
         EnUI(Sub() f.reduccionInforma.PerformClick())
-        Assert.Equal((True, False, 170, 0), EnUI(Function() (f.TableLayout1.Visible, f.reduccionInforma.Visible, f.ventaplan.Left, f.Width - 18 - 170 - f.ventaplan.Width)))
+        Esperar(Function() f.TableLayout1.Visible AndAlso Not f.reduccionInforma.Visible AndAlso f.ventaplan.Left = 170 AndAlso f.ventaplan.Width = f.Width - 18 - 170)
     End Sub
 
     <Fact>
