@@ -56,6 +56,29 @@ Public Class ConexionTests
              End Sub)
     End Sub
 
+    ''' <summary>
+    ''' In mode 2 (MOMA) a receiver farther from the crane centre than the crane's length plus 10
+    ''' stops the link and says so: the replayed fix lies some 3.6 km from the default centre.
+    ''' </summary>
+    <Fact>
+    Public Sub ModoMomaFueraDelAreaDesconecta()
+        Dim f = Iniciar(True)
+        Dim g = Abrir(Of Form_configGrua)(Sub() f.ToolconfigGrua.PerformClick())
+        EnUI(Sub()
+                 g.comboModalidad.SelectedIndex = enumCraneMode.pluma_planta - 1
+                 g.Button_Aceptar.PerformClick()
+             End Sub)
+        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        ElegirFichero(Sub() d.eligeFicheroLog.PerformClick(), LogDePrueba())
+        EnUI(Sub()
+                 d.CheckReproducirLog.Checked = True
+                 d.Button_Aceptar.PerformClick()
+                 Tecla(f, Keys.F1)
+             End Sub)
+        Assert.Equal(CStr(leeretiqueta("Form1", "frase32")), Responder())
+        Assert.False(EnUI(Function() f.Timer1.Enabled))
+    End Sub
+
     ''' <summary>The receiver stand-in at 41.385, 2.1734, 52.31 m with DGPS and 7 satellites.</summary>
     Private Function ArrancarEmisor(ByVal destino As String) As Process
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Carpeta, "GnssReceiver.exe") & """ " & destino & " 41.385 2.1734 52.31 2 7") With {.UseShellExecute = False, .RedirectStandardOutput = True})

@@ -31,7 +31,10 @@ Public Module Programa
                 originales(f) = File.ReadAllBytes(Path.Combine(Carpeta, f))
             Next
             ' Leaves them shipped for the next run too.
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e) Restaurar()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e)
+                                                                 Finalizar()
+                                                                 Restaurar()
+                                                             End Sub
             Dim listo As New ManualResetEvent(False)
             hiloUI = New Thread(Sub()
                                     ancla = New Control
@@ -46,6 +49,7 @@ Public Module Programa
             listo.WaitOne()
         End If
         If nuevo OrElse principal Is Nothing OrElse principal.IsDisposed Then
+            Finalizar()
             EnUI(Sub()
                      If principal IsNot Nothing AndAlso Not principal.IsDisposed Then
                          CType(principal, Form1).Timer1.Enabled = False
@@ -65,6 +69,23 @@ Public Module Programa
         End If
         Return principal
     End Function
+
+    ''' <summary>
+    ''' Disposes the hidden default-instance dialogs and finalizes the other dialogs that earlier
+    ''' tests left behind while the form that owns them is still open: under Mono a dialog that is
+    ''' disposed or finalized lays out its owner, which fails once the owner is gone.
+    ''' </summary>
+    Private Sub Finalizar()
+        EnUI(Sub()
+                 Dim formularios = Global.Neptune_Crane.My.MyProject.Forms
+                 For Each campo In formularios.GetType().GetFields()
+                     Dim x = TryCast(campo.GetValue(formularios), Form)
+                     If x IsNot Nothing AndAlso x IsNot principal AndAlso Not x.Visible Then x.Dispose()
+                 Next
+             End Sub)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 
     ''' <summary>Puts back the shipped settings, language and report-format files.</summary>
     Public Sub Restaurar()
