@@ -58,23 +58,14 @@ Public Class ConexionTests
 
     ''' <summary>
     ''' In mode 2 (MOMA) a receiver farther from the crane centre than the crane's length plus 10
-    ''' stops the link and says so: the replayed fix lies some 3.6 km from the default centre.
+    ''' stops the link and says so: the replayed fix lies some 3.6 km from the default centre. The
+    ''' mode is switched once the link runs, as the crane dialog is closed to a running link.
     ''' </summary>
     <Fact>
     Public Sub ModoMomaFueraDelAreaDesconecta()
         Dim f = Iniciar(True)
-        Dim g = Abrir(Of Form_configGrua)(Sub() f.ToolconfigGrua.PerformClick())
-        EnUI(Sub()
-                 g.comboModalidad.SelectedIndex = enumCraneMode.pluma_planta - 1
-                 g.Button_Aceptar.PerformClick()
-             End Sub)
-        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
-        ElegirFichero(Sub() d.eligeFicheroLog.PerformClick(), LogDePrueba())
-        EnUI(Sub()
-                 d.CheckReproducirLog.Checked = True
-                 d.Button_Aceptar.PerformClick()
-                 Tecla(f, Keys.F1)
-             End Sub)
+        ConectarSimulacion(f, LogDePrueba())
+        EnUI(Sub() oProyecto.grua_Modalidad = enumCraneMode.pluma_planta)
         Assert.Equal(CStr(leeretiqueta("Form1", "frase32")), Responder())
         Assert.False(EnUI(Function() f.Timer1.Enabled))
     End Sub

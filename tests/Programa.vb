@@ -32,7 +32,7 @@ Public Module Programa
             Next
             ' Leaves them shipped for the next run too.
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(s, e)
-                                                                 Finalizar()
+                                                                 Finalizar(True)
                                                                  Restaurar()
                                                              End Sub
             Dim listo As New ManualResetEvent(False)
@@ -49,6 +49,7 @@ Public Module Programa
             listo.WaitOne()
         End If
         If nuevo OrElse principal Is Nothing OrElse principal.IsDisposed Then
+            CerrarDialogos()
             Finalizar()
             EnUI(Sub()
                      If principal IsNot Nothing AndAlso Not principal.IsDisposed Then
@@ -71,18 +72,21 @@ Public Module Programa
     End Function
 
     ''' <summary>
-    ''' Disposes the hidden default-instance dialogs and finalizes the other dialogs that earlier
-    ''' tests left behind while the form that owns them is still open: under Mono a dialog that is
-    ''' disposed or finalized lays out its owner, which fails once the owner is gone.
+    ''' Finalizes the dialogs that earlier tests left behind while the form that owns them is still
+    ''' open: under Mono a dialog that is disposed or finalized lays out its owner, which fails once
+    ''' the owner is gone. At the end of the run, finalizar also disposes the hidden dialogs that
+    ''' the program keeps as default instances.
     ''' </summary>
-    Private Sub Finalizar()
-        EnUI(Sub()
-                 Dim formularios = Global.Neptune_Crane.My.MyProject.Forms
-                 For Each campo In formularios.GetType().GetFields()
-                     Dim x = TryCast(campo.GetValue(formularios), Form)
-                     If x IsNot Nothing AndAlso x IsNot principal AndAlso Not x.Visible Then x.Dispose()
-                 Next
-             End Sub)
+    Private Sub Finalizar(Optional ByVal alFinal As Boolean = False)
+        If alFinal Then
+            EnUI(Sub()
+                     Dim formularios = Global.Neptune_Crane.My.MyProject.Forms
+                     For Each campo In formularios.GetType().GetFields()
+                         Dim x = TryCast(campo.GetValue(formularios), Form)
+                         If x IsNot Nothing AndAlso x IsNot principal AndAlso Not x.Visible Then x.Dispose()
+                     Next
+                 End Sub)
+        End If
         GC.Collect()
         GC.WaitForPendingFinalizers()
     End Sub
