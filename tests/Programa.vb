@@ -111,9 +111,11 @@ Public Module Programa
 
     ''' <summary>
     ''' Starts accion on the UI thread without waiting for it, as a click that opens a modal dialog,
-    ''' and returns the first open form of type T once it shows.
+    ''' and returns the first open form of type T once it shows. A dialog of that type still closing
+    ''' is waited for first, since the program shows some dialogs again as the same instance.
     ''' </summary>
     Public Function Abrir(Of T As Form)(ByVal accion As Action, Optional ByVal segundos As Integer = 20) As T
+        Esperar(Function() Not Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible), segundos)
         ancla.BeginInvoke(accion)
         Dim dialogo As T = Nothing
         Esperar(Function()
