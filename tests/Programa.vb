@@ -27,6 +27,8 @@ Public Module Programa
     ''' </summary>
     Public Function Iniciar(Optional ByVal nuevo As Boolean = False, Optional ByVal preparar As Action = Nothing) As Form1
         If hiloUI Is Nothing Then
+            ' Mono's file dialogs start in the desktop folder and refuse any name while it is missing.
+            Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify))
             For Each f In New String() {"BlocsCFG.ini", "Forms_Informes.ini", "Idiomas/ES.ini"}
                 originales(f) = File.ReadAllBytes(Path.Combine(Carpeta, f))
             Next
@@ -147,13 +149,22 @@ Public Module Programa
                     Return d IsNot Nothing
                 End Function)
         ' The dialog may still be filling itself in when it shows, so the name is written again
-        ' until the button closes it.
+        ' until the button closes it. The button is pressed without waiting, and not again while a
+        ' press is still running, so that a message the dialog shows and no one answers ends in a
+        ' timeout rather than a hang.
+        Dim pulsando = False
         Esperar(Function()
                     If Not d.Visible Then Return True
+                    If pulsando Then Return False
                     Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
                     nombre.Text = ruta
-                    d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
-                    Return Not d.Visible
+                    Dim boton = d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top)
+                    pulsando = True
+                    d.BeginInvoke(New Action(Sub()
+                                                 boton.PerformClick()
+                                                 pulsando = False
+                                             End Sub))
+                    Return False
                 End Function)
     End Sub
 
