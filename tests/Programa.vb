@@ -150,18 +150,18 @@ Public Module Programa
                 End Function)
         ' The dialog may still be filling itself in when it shows, so the name is written again
         ' until the button closes it. The button is pressed without waiting, and not again while a
-        ' press is still running, so that a message the dialog shows and no one answers ends in a
-        ' timeout rather than a hang.
-        Dim pulsando = False
+        ' press is still running or the dialog may still be closing after one, so that a message the
+        ' dialog shows and no one answers ends in a timeout rather than a hang.
+        Dim pulsando = False, pulsado = DateTime.MinValue
         Esperar(Function()
                     If Not d.Visible Then Return True
-                    If pulsando Then Return False
-                    Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
-                    nombre.Text = ruta
-                    Dim boton = d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top)
+                    If pulsando OrElse DateTime.Now < pulsado.AddSeconds(1) Then Return False
                     pulsando = True
                     d.BeginInvoke(New Action(Sub()
-                                                 boton.PerformClick()
+                                                 Dim nombre = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First()
+                                                 nombre.Text = ruta
+                                                 d.Controls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Top = nombre.Top).PerformClick()
+                                                 pulsado = DateTime.Now
                                                  pulsando = False
                                              End Sub))
                     Return False
