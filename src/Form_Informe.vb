@@ -510,13 +510,13 @@ Public Class Form_Informe
             If statgps1 = 0 Then texto = "INVALID"
             If statgps1 = 1 Then texto = "AUTONOMOUS"
             If statgps1 = 2 Then texto = "DGPS"
-            If statgps1 = 3 Then texto = "RTK_FLOAT"
+            If statgps1 = 5 Then texto = "RTK_FLOAT"
             If statgps1 = 4 Then texto = "RTK"
 
             If statgps2 = 0 Then texto2 = "INVALID"
             If statgps2 = 1 Then texto2 = "AUTONOMOUS"
             If statgps2 = 2 Then texto2 = "DGPS"
-            If statgps2 = 3 Then texto2 = "RTK_FLOAT"
+            If statgps2 = 5 Then texto2 = "RTK_FLOAT"
             If statgps2 = 4 Then texto2 = "RTK"
 
             If presen = 1 Then nombrext = "contorno"
@@ -896,13 +896,13 @@ Public Class Form_Informe
             If statgps1 = 0 Then texto = "INVALID"
             If statgps1 = 1 Then texto = "AUTONOMOUS"
             If statgps1 = 2 Then texto = "DGPS"
-            If statgps1 = 3 Then texto = "RTK_FLOAT"
+            If statgps1 = 5 Then texto = "RTK_FLOAT"
             If statgps1 = 4 Then texto = "RTK"
 
             If statgps2 = 0 Then texto1 = "INVALID"
             If statgps2 = 1 Then texto1 = "AUTONOMOUS"
             If statgps2 = 2 Then texto1 = "DGPS"
-            If statgps2 = 3 Then texto1 = "RTK_FLOAT"
+            If statgps2 = 5 Then texto1 = "RTK_FLOAT"
             If statgps2 = 4 Then texto1 = "RTK"
 
             If presen = 1 Then nombrext = "contorno"

@@ -10,13 +10,13 @@ Public Class InformeTests
 
     ''' <summary>
     ''' Starts with a points file of the last session: two design points (P), one stake-out point
-    ''' (R) and one of another type, which no filter but "all" lists.
+    ''' (R, in RTK float on both receivers) and one of another type, which no filter but "all" lists.
     ''' </summary>
     Public Sub New()
         Dim gps = Path.Combine(carpeta, "puntos.gps")
         File.WriteAllLines(gps, {"# VERSION,1.0.22.0", "# MODE, 1", "",
             "P1,100.500,200.250,3.000,01/02/2024,10:00:00,4,12,41.1,2.1,50.0,0,0,0,0,0,90.000,255,2.000,1.000,1,P,,0,0,0",
-            "R1,101.000,201.000,4.000,01/02/2024,10:01:00,3,10,41.2,2.2,51.0,0,0,0,0,0,45.000,255,2.000,1.000,2,R,A7,0.100,0.200,0.300",
+            "R1,101.000,201.000,4.000,01/02/2024,10:01:00,5,10,41.2,2.2,51.0,5,8,41.2,2.2,51.0,45.000,255,2.000,1.000,2,R,A7,0.100,0.200,0.300",
             "X1,104.000,204.000,7.000,01/02/2024,10:03:00,1,5,41.4,2.4,53.0,0,0,0,0,0,0.000,255,2.000,1.000,1,X,,0,0,0",
             "P2,102.000,202.000,5.000,01/02/2024,10:02:00,2,9,41.3,2.3,52.0,0,0,0,0,0,0.000,255,2.000,1.000,1,P,,0,0,0"})
         f = Iniciar(True, Sub() Call New CIniArray().IniWrite(Path.Combine(Programa.Carpeta, "BlocsCFG.ini"), "Ficheros", "ultimoFich_puntosGPS", gps))
@@ -44,6 +44,16 @@ Public Class InformeTests
         Assert.Equal(Texto("frase22"), CerrarMsgBox())
         Return File.ReadAllLines(fichero, Text.Encoding.GetEncoding(1252))
     End Function
+
+    ''' <summary>Stores a custom format of type "0" (all points), which the format list offers at index 7.</summary>
+    Private Shared Sub FormatoPropio(ByVal nombre As String, ByVal campos As String)
+        Dim ini As New CIniArray
+        Dim formatos = Path.Combine(Programa.Carpeta, "Forms_Informes.ini")
+        ini.IniWrite(formatos, "General", "total", "2")
+        ini.IniWrite(formatos, "formato_2", "nombre", nombre)
+        ini.IniWrite(formatos, "formato_2", "campos", campos)
+        ini.IniWrite(formatos, "formato_2", "tipo", "0")
+    End Sub
 
     <Fact>
     Public Sub LaRejillaListaLosPuntosYElTipoLaFiltra()
@@ -79,6 +89,17 @@ Public Class InformeTests
                       String.Join(vbTab, "P2", "102.000", "202.000", "5.000")}, lineas.Skip(12))
     End Sub
 
+    ''' <summary>RTK float (GGA quality 5) is named in the grid and in the export, for both receivers.</summary>
+    <Fact>
+    Public Sub ElEstadoRTKFlotanteSeNombra()
+        EnUI(Sub() oProyecto.grua_Modalidad = 3)
+        Dim inf = AbrirInforme()
+        Assert.Equal({"RTK_FLOAT", "RTK_FLOAT"}, EnUI(Function() {CStr(inf.grid.Item(7, 1).Value), CStr(inf.grid.Item(12, 1).Value)}))
+        EnUI(Sub() inf.Button_Salir.PerformClick())
+        FormatoPropio("Estados", "1,7,12")
+        Assert.Equal({"P1,RTK,INVALID", "R1,RTK_FLOAT,RTK_FLOAT", "P2,DGPS,INVALID"}, Generar(7, "estados.asc").Skip(1))
+    End Sub
+
     ''' <summary>
     ''' The export filter: a stake-out format writes R records only, a custom format of type "0" (all)
     ''' writes P and R records; a record of any other type is never written.
@@ -86,12 +107,7 @@ Public Class InformeTests
     <Fact>
     Public Sub ElTipoDelFormatoEligeLosPuntosExportados()
         Assert.Equal({"R1,A7,0.300,0.100,0.200"}, Generar(4, "replanteo.asc").Skip(1))
-        Dim ini As New CIniArray
-        Dim formatos = Path.Combine(Programa.Carpeta, "Forms_Informes.ini")
-        ini.IniWrite(formatos, "General", "total", "2")
-        ini.IniWrite(formatos, "formato_2", "nombre", "Nombres")
-        ini.IniWrite(formatos, "formato_2", "campos", "1,22")
-        ini.IniWrite(formatos, "formato_2", "tipo", "0")
+        FormatoPropio("Nombres", "1,22")
         Assert.Equal({"P1,P", "R1,R", "P2,P"}, Generar(7, "todos.asc").Skip(1))
     End Sub
 
