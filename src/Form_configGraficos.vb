@@ -254,21 +254,18 @@ Public Class Form_configGraficos
 
     Private Sub colfondo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colfondo.Click
         ' This only toggles between black and white, so any other stored background turns black on
-        ' the first click. Like the grid colour, it is written to oProyecto at once, while the
-        ' trace colours are written only on accept.
+        ' the first click. Like the other colours, it is written to oProyecto only on accept.
         If colfondo.BackColor.ToArgb() = Color.Black.ToArgb() Then
             Me.colfondo.BackColor = Color.White
         Else
             Me.colfondo.BackColor = Color.Black
         End If
-        oProyecto.color_fondo = colfondo.BackColor.ToArgb()
     End Sub
 
     Private Sub colrejilla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colrejilla.Click
         ColorDialog1.Color = colrejilla.BackColor
         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             colrejilla.BackColor = ColorDialog1.Color
-            oProyecto.color_rejilla = colrejilla.BackColor.ToArgb()
         End If
     End Sub
 

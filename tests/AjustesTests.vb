@@ -37,6 +37,27 @@ Public Class AjustesTests
     End Sub
 
     <Fact>
+    Public Sub GraficosColorDeFondoSoloConAceptar()
+        Dim f = Programa.Iniciar(True)
+        Dim antes = oProyecto.color_fondo
+        Dim d = Abrir(Of Form_configGraficos)(Sub() f.ToolconfigGraficos.PerformClick())
+        EnUI(Sub()
+                 d.colfondo.PerformClick()
+                 d.Button_Cancelar.PerformClick()
+             End Sub)
+        Assert.Equal(antes, oProyecto.color_fondo)
+        d = Abrir(Of Form_configGraficos)(Sub() f.ToolconfigGraficos.PerformClick())
+        Dim nuevo = EnUI(Function()
+                             d.colfondo.PerformClick()
+                             Dim c = d.colfondo.BackColor.ToArgb()
+                             d.Button_Aceptar.PerformClick()
+                             Return c
+                         End Function)
+        Assert.NotEqual(antes, nuevo)
+        Assert.Equal(nuevo, oProyecto.color_fondo)
+    End Sub
+
+    <Fact>
     Public Sub GruaAsistenteHallaElCentroYAceptarGuardaLosPuntos()
         Dim f = Programa.Iniciar(True)
         Dim d = Abrir(Of Form_configGrua)(Sub() f.ToolconfigGrua.PerformClick())
