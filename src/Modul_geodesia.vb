@@ -1030,21 +1030,20 @@ salir_DatumExistente:
         PosNumeroLg = Math.Truncate(lonentrada)
         palabraLg = Str(PosNumeroLg)
         Oro = lonentrada - PosNumeroLg
-        ' The integer part is read as text. Str puts a leading space before a non-negative number,
-        ' so characters 1 and 2 hold a single degree digit and characters 3 and 4 the minutes. The
-        ' fraction, times 60, becomes seconds. Example: 330.5 gives " 330", so 3º 30' 30''.
-        longrad = Val(Mid(palabraLg, 1, 2))
-        longmin = Val(Mid(palabraLg, 3, 2))
+        ' The integer part holds the degrees above its last two digits and the minutes in them. The
+        ' fraction, times 60, becomes seconds. Example: 330.5 gives 3º 30' 30''.
+        longrad = PosNumeroLg \ 100
+        longmin = PosNumeroLg Mod 100
         lonseg = Oro * 60
         latentrada = latitud
         PosNumeroLg = Math.Truncate(latentrada)
         palabraLg = Str(PosNumeroLg)
         Oro = latentrada - PosNumeroLg
         Dim latgrad, latmin, latseg As Double
-        ' Latitude takes a three-character degree slice instead: 4030.25 gives " 4030", so 40º 30'
-        ' 15''. The packed input carries no sign; the hemisphere comes from OrientaNS below.
-        latgrad = Val(Mid(palabraLg, 1, 3))
-        latmin = Val(Mid(palabraLg, 4, 2))
+        ' Latitude likewise: 4030.25 gives 40º 30' 15''. The packed input carries no sign; the
+        ' hemisphere comes from OrientaNS below.
+        latgrad = PosNumeroLg \ 100
+        latmin = PosNumeroLg Mod 100
         latseg = Oro * 60
         ' Only "W" and "S" flip signs here, while the table routines also accept "O" for west.
         ' Each part is negated on its own so that ((s/60 + m)/60 + d) stays on one side of zero.

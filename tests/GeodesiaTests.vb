@@ -23,6 +23,16 @@ Public Class GeodesiaTests
                     End Function)
     End Function
 
+    ''' <summary>Starts with the shipped files and selects a row of France, as the geodesy dialog's Aceptar does.</summary>
+    Private Shared Sub Francia(ByVal proyeccion As Integer, ByVal txtProyeccion As String, ByVal datum As Integer, ByVal txtDatum As String)
+        Iniciar(True)
+        EnUI(Sub()
+                 oProyecto.geo_Pais = 1 : oProyecto.geo_Proyeccion = proyeccion : oProyecto.geo_Datum = datum
+                 oProyecto.geo_txtPais = "Francia" : oProyecto.geo_txtProyeccion = txtProyeccion : oProyecto.geo_txtDatum = txtDatum
+                 oProyecto.AplicarGeodesia()
+             End Sub)
+    End Sub
+
     ''' <summary>
     ''' A user country as the projection editor stores it in Geoides/Geodesica2.tab: Portugal,
     ''' PT-TM06/ETRS89 (transverse Mercator on GRS80, origin 39º 40' 05.73" N 8º 07' 59.19" W,
@@ -91,15 +101,19 @@ Public Class GeodesiaTests
     ''' <summary>France on Lambert-93, the Lambert (2SP) branch: a fix in Paris.</summary>
     <Fact>
     Public Sub Lambert93DeUnPunto()
-        Iniciar(True)
-        EnUI(Sub()
-                 oProyecto.geo_Pais = 1 : oProyecto.geo_Proyeccion = 0 : oProyecto.geo_Datum = 0
-                 oProyecto.geo_txtPais = "Francia" : oProyecto.geo_txtProyeccion = "Lambert (2SP)" : oProyecto.geo_txtDatum = "Lambert-93/RGF93"
-                 oProyecto.AplicarGeodesia()
-             End Sub)
+        Francia(0, "Lambert (2SP)", 0, "Lambert-93/RGF93")
         Dim xy = Proyectar("4851.2345", "00220.6789")
         Assert.Equal(651912.4635, xy(0), 0.001)
         Assert.Equal(6861740.5425, xy(1), 0.001)
+    End Sub
+
+    ''' <summary>France in UTM 32 North: a longitude of two degree digits (47º 30' N 10º 30' E).</summary>
+    <Fact>
+    Public Sub LongitudDeDosCifrasDeGrado()
+        Francia(1, "Transversal Mercator", 1, "32 North/RGF93")
+        Dim xy = Proyectar("4730.0000", "01030.0000")
+        Assert.Equal(612969.037, xy(0), 0.001)
+        Assert.Equal(5261820.11, xy(1), 0.001)
     End Sub
 
     ''' <summary>
