@@ -1020,7 +1020,6 @@ salir_DatumExistente:
     Public Sub calcular_Proyectadas(ByVal longitud As Double, ByVal latitud As Double, ByVal Helip As Double, ByVal Zorto As Double, ByRef Xproyec As Double, ByRef Yproyec As Double, ByRef Hproyec As Double, ByRef Zproyec As Double, ByRef NN As Double)
         Dim lonentrada, latentrada As Double
         Dim PosNumeroLg As Integer
-        Dim palabraLg As String
         Dim grado, kk, wwgrad, wwmin, wwseg As Double
         Dim longrad, longmin, lonseg As Double
         Dim LonIgm, LatIgm, Oro, Zz As Double
@@ -1028,7 +1027,6 @@ salir_DatumExistente:
         facElipBGlobal = 6356752.314245
         lonentrada = longitud
         PosNumeroLg = Math.Truncate(lonentrada)
-        palabraLg = Str(PosNumeroLg)
         Oro = lonentrada - PosNumeroLg
         ' The integer part holds the degrees above its last two digits and the minutes in them. The
         ' fraction, times 60, becomes seconds. Example: 330.5 gives 3º 30' 30''.
@@ -1037,7 +1035,6 @@ salir_DatumExistente:
         lonseg = Oro * 60
         latentrada = latitud
         PosNumeroLg = Math.Truncate(latentrada)
-        palabraLg = Str(PosNumeroLg)
         Oro = latentrada - PosNumeroLg
         Dim latgrad, latmin, latseg As Double
         ' Latitude likewise: 4030.25 gives 40º 30' 15''. The packed input carries no sign; the
