@@ -21,8 +21,8 @@ Public Class cLog
         Verzio = "1.0"
         nm = FreeFile()
         FileOpen(nm, Filename, OpenMode.Append)
-        Print(nm, "SOH")
-        Print(nm, "VERSION," & Verzio)
+        PrintLine(nm, "SOH")
+        PrintLine(nm, "VERSION," & Verzio)
         FileClose(nm)
     End Sub
     ''' <summary>
