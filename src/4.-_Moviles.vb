@@ -137,11 +137,12 @@ Public Class cMoviles
             Dim Bmp As Bitmap
             Dim red As Drawing.Color
             Bmp = New Bitmap(Form1.ventaplan.Width, Form1.ventaplan.Height)
-            Dim g As System.Drawing.Graphics
-            g = System.Drawing.Graphics.FromImage(Bmp)
+            Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Bmp)
             ' The picture box shows this bitmap from here on, so whatever is drawn before an
             ' exception still appears.
+            Dim anterior As Image = Form1.ventaplan.Image
             Form1.ventaplan.Image = Bmp
+            If anterior IsNot Nothing AndAlso anterior IsNot Bmp_copia Then anterior.Dispose()
             ' Only the local variable is reassigned; g still targets the new bitmap, so Bmp_copia
             ' is copied in as the background and never drawn on.
             Bmp = Bmp_copia
@@ -197,6 +198,7 @@ Public Class cMoviles
             If circulocapturaactivo Then pinta_circulo3(g, xextremo1circulocaptura, yextremo1circulocaptura, radiocirculocaptura, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
             If cuadrocapturaactivo Then pinta_cuadro3(g, xextremo1cuadrocaptura, yextremo1cuadrocaptura, anchuracuadrocaptura, alturacuadrocaptura, tipolineacuadrocaptura, grosorcuadrocaptura, colorcuadrocaptura, 255)
             If cuadrozoomactivo Then pinta_cuadro3(g, xextremo1cuadrozoom, yextremo1cuadrozoom, anchuracuadrozoom, alturacuadrozoom, tipolineacuadrozoom, grosorcuadrozoom, colorcuadrozoom, 255)
+            End Using
 
             ' dibufin ends True whether drawing completes or throws.
             dibufin = True
