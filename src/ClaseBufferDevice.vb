@@ -61,7 +61,7 @@ Public Class ClaseBufferDevice
             Return RAW_GGA
         End Get
         Set(value As String)
-            MessageGGA = value
+            RAW_GGA = value
 
         End Set
     End Property
@@ -70,7 +70,7 @@ Public Class ClaseBufferDevice
             Return RAW_VTG
         End Get
         Set(value As String)
-            MessageVTG = value
+            RAW_VTG = value
 
         End Set
     End Property
@@ -79,7 +79,7 @@ Public Class ClaseBufferDevice
             Return RAW_GST
         End Get
         Set(value As String)
-            MessageGST = value
+            RAW_GST = value
         End Set
     End Property
     Public Property HDT_Str As String
@@ -87,7 +87,7 @@ Public Class ClaseBufferDevice
             Return RAW_HDT
         End Get
         Set(value As String)
-            MessageHDT = value
+            RAW_HDT = value
         End Set
     End Property
     Public Property VGK_Str As String
@@ -95,7 +95,7 @@ Public Class ClaseBufferDevice
             Return RAW_VGK
         End Get
         Set(value As String)
-            MessageVGK = value
+            RAW_VGK = value
         End Set
     End Property
     ' DECLARACIÓN DE VARIABLES -------------------------------------------------------
@@ -844,7 +844,7 @@ Public Class ClaseBufferDevice
         ' Subtraction ignores DateTime.Kind, and the result keeps fractional seconds. Because the
         ' subtracted date is the same on every call, the gap between two stamps is the elapsed
         ' seconds.
-        Return (currDate - New DateTime(1970, 1, 1, 0, 0, 0, 0).ToLocalTime).TotalSeconds
+        Return (currDate - New DateTime(1970, 1, 1, 0, 0, 0, 0)).TotalSeconds
     End Function
 
 End Class

@@ -354,7 +354,7 @@ Public Class cEquipo
 
 
     Private Function GetUnixTimestamp(currDate As DateTime) As Double
-        Dim t As TimeSpan = currDate - (New DateTime(1970, 1, 1, 0, 0, 0, 0)).ToLocalTime
+        Dim t As TimeSpan = currDate - New DateTime(1970, 1, 1, 0, 0, 0, 0)
         Return t.TotalSeconds
     End Function
 
