@@ -65,6 +65,9 @@ Public Class ClaseClienteSocket
         End While
         'Matar el hilo de la conexion si es que no hay conexion
         hiloConexionTCP.Abort()
+        If Not isConnected AndAlso clienteTCP IsNot Nothing Then
+            clienteTCP.Close()
+        End If
         Return isConnected
     End Function
     'Este metodo se ejecuta en un hilo para no congelar el interfaz principal
@@ -80,13 +83,20 @@ Public Class ClaseClienteSocket
             isConnected = True
         Catch ex As Exception
             isConnected = False
+            If clienteTCP IsNot Nothing Then
+                clienteTCP.Close()
+            End If
         End Try
     End Sub
     'cierra todo
 
     Public Sub Desconectar()
-        clienteTCP.Close()
-        hiloMensajeServidor.Abort()
+        If clienteTCP IsNot Nothing Then
+            clienteTCP.Close()
+        End If
+        If hiloMensajeServidor IsNot Nothing Then
+            hiloMensajeServidor.Abort()
+        End If
     End Sub
     'Enviar los datos introducidos en el interfaz hacia el servidor
 
