@@ -11,6 +11,7 @@ Partial Public Class Form1
         Toolconectar.Enabled = False
         Fconfigarch.ShowDialog()
         Toolconectar.Enabled = True
+        Fconfigarch.Dispose()
     End Sub
 
     Private Sub ToolconfigGrua_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolconfigGrua.Click
