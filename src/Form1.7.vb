@@ -100,6 +100,9 @@ Partial Public Class Form1
 
             dirfichexport = carpfichexport & "\Neptune_TMP"
 
+            If System.IO.Directory.Exists(dirfichexport) = True Then
+                My.Computer.FileSystem.DeleteDirectory(dirfichexport, FileIO.DeleteDirectoryOption.DeleteAllContents)
+            End If
             If System.IO.Directory.Exists(dirfichexport) = False Then
                 ' CREAMOS DIRECTORIO DE EXPORTACION
                 System.IO.Directory.CreateDirectory(dirfichexport)
