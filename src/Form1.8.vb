@@ -243,10 +243,12 @@ Partial Public Class Form1
         If arch = "" Then Exit Sub
         Do While arch <> ""
             numarch += 1
-            ' Files are stored from index 1, so the folder can hold at most 15 .ini files.
+            ' Files are stored from index 1. The array grows when the folder holds more files.
+            If numarch > UBound(arch_i) Then ReDim Preserve arch_i(numarch)
             arch_i(numarch) = arch
             arch = Dir$()
         Loop
+        If numarch > UBound(listLenguajes) Then ReDim listLenguajes(numarch, 2)
 
         For i = 1 To numarch
             arch = arch_i(i)
@@ -460,7 +462,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        Stop
+        If System.Diagnostics.Debugger.IsAttached Then Stop
     End Sub
 
 End Class
