@@ -232,10 +232,10 @@ salir:
         End If
     End Sub
     Private Sub textBlocal_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textBlocal.LostFocus
-        If opcionB.Checked = False And Trim(textBlocal.Text) <> "" And Val(textBlocal.Text) < 6354000 Then
+        If opcionB.Checked = True And Trim(textBlocal.Text) <> "" And Val(textBlocal.Text) < 6354000 Then
             textBlocal.Text = "6354000"
             MsgBox(frase8, vbInformation, frase0)
-        ElseIf opcionB.Checked = False And Trim(textBlocal.Text) <> "" And Val(textBlocal.Text) > 6359000 Then
+        ElseIf opcionB.Checked = True And Trim(textBlocal.Text) <> "" And Val(textBlocal.Text) > 6359000 Then
             textBlocal.Text = "6359000"
             MsgBox(frase9, vbInformation, frase0)
         End If
@@ -253,10 +253,10 @@ salir:
         End If
     End Sub
     Private Sub textachatalocal_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textachatalocal.LostFocus
-        If opcion1F.Checked = False And Trim(textachatalocal.Text) <> "" And Val(textachatalocal.Text) < 236 Then
+        If opcion1F.Checked = True And Trim(textachatalocal.Text) <> "" And Val(textachatalocal.Text) < 236 Then
             textachatalocal.Text = "236"
             MsgBox(frase10, vbInformation, frase0)
-        ElseIf opcion1F.Checked = False And Trim(textachatalocal.Text) <> "" And Val(textachatalocal.Text) > 398 Then
+        ElseIf opcion1F.Checked = True And Trim(textachatalocal.Text) <> "" And Val(textachatalocal.Text) > 398 Then
             textachatalocal.Text = "398"
             MsgBox(frase11, vbInformation, frase0)
         End If
