@@ -101,6 +101,7 @@ Partial Public Class FormEditCalGeo
 
             checkUTM.Enabled = False
             Huso1.Enabled = False
+            Hemi1.Enabled = False
 
             textZona.ReadOnly = True
             textLadCentral.ReadOnly = True
