@@ -219,7 +219,7 @@ Partial Public Class FormEditCalGeo
                             'Cambio de zona y dátum
                             formbis.rotulo = frase11
                             formbis.activaZona = True
-                            formbis.txtZona = textZona.Text
+                            formbis.txtZona = zona
                             formbis.activaDatum = True
                             formbis.txtDatum = textDatum.Text
                             formbis.ShowDialog()
@@ -228,48 +228,48 @@ Partial Public Class FormEditCalGeo
                             If formbis.txtZona = "" And formbis.txtDatum = "" Then
                                 Exit Sub
                             End If
-                            textZona.Text = formbis.txtZona
+                            ponZona(formbis.txtZona)
                             textDatum.Text = formbis.txtDatum
                         End If
                         If origen = True And resp2 = False Then
                             'cambio de dátum
                             formbis.rotulo = frase12
                             formbis.activaZona = False
-                            formbis.txtZona = textZona.Text
+                            formbis.txtZona = zona
                             formbis.activaDatum = True
                             formbis.txtDatum = textDatum.Text
                             formbis.ShowDialog()
                             If formbis.txtZona = "" And formbis.txtDatum = "" Then
                                 Exit Sub
                             End If
-                            textZona.Text = formbis.txtZona
+                            ponZona(formbis.txtZona)
                             textDatum.Text = formbis.txtDatum
                         End If
                         If origen = False And resp2 = True Then
                             'cambio de zona
                             formbis.rotulo = frase13
                             formbis.activaZona = True
-                            formbis.txtZona = textZona.Text
+                            formbis.txtZona = zona
                             formbis.activaDatum = False
                             formbis.txtDatum = textDatum.Text
                             formbis.ShowDialog()
                             If formbis.txtZona = "" And formbis.txtDatum = "" Then
                                 Exit Sub
                             End If
-                            textZona.Text = formbis.txtZona
+                            ponZona(formbis.txtZona)
                             textDatum.Text = formbis.txtDatum
                         End If
                         If origen = True And resp2 = True Then
                             formbis.rotulo = frase14
                             formbis.activaZona = True
-                            formbis.txtZona = textZona.Text
+                            formbis.txtZona = zona
                             formbis.activaDatum = True
                             formbis.txtDatum = textDatum.Text
                             formbis.ShowDialog()
                             If formbis.txtZona = "" And formbis.txtDatum = "" Then
                                 Exit Sub
                             End If
-                            textZona.Text = formbis.txtZona
+                            ponZona(formbis.txtZona)
                             textDatum.Text = formbis.txtDatum
                         End If
 
@@ -488,6 +488,16 @@ Partial Public Class FormEditCalGeo
         ' AplicaOrigen is True.
         Me.Close()
 
+    End Sub
+
+    Private Sub ponZona(valor As String)
+        If ComboProyec.SelectedIndex = 1 Then
+            textZona1sp.Text = valor
+        ElseIf ComboProyec.SelectedIndex = 2 Then
+            textZona2sp.Text = valor
+        Else
+            textZona.Text = valor
+        End If
     End Sub
 
 End Class
