@@ -88,7 +88,7 @@ Partial Public Class FormEditCalGeo
         'Parametros Proyeccion
         'UTM
         'Compara datos del UTM original y actual, si hay alguna diferencia, asigna True para Dif_Proyeccion (diferencia se ha producido) 
-        If checkUTM.Checked = True And oriUTM = "no" Then
+        If (checkUTM.Checked = True And oriUTM = "no") Or (checkUTM.Checked = False And oriUTM = "si") Then
             DifProyeccion = True
         End If
 
@@ -588,7 +588,7 @@ Partial Public Class FormEditCalGeo
 
     Private Sub textYa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles textYa.TextChanged
 
-        If comboMetodo.Text = frase9 Or comboMetodo.Text = "Molodensky" And textYa.Focused Then
+        If (comboMetodo.Text = frase9 Or comboMetodo.Text = "Molodensky") And textYa.Focused Then
             textYde.Text = Format(Val(textYa.Text) * -1, "0.000") : rutpunto(textYde.Text)
         End If
 
