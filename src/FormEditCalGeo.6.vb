@@ -396,10 +396,10 @@ siguiente_linea:
         rut_darformato_geodesica(textLadCentral2sp.Text, "latitud")
     End Sub
     Private Sub textParalelo12sp_LostFocus(sender As Object, e As EventArgs) Handles textParalelo12sp.LostFocus
-        rut_darformato_geodesica(textParalelo12sp.Text, "longitud")
+        rut_darformato_geodesica(textParalelo12sp.Text, "latitud")
     End Sub
     Private Sub textParalelo22sp_LostFocus(sender As Object, e As EventArgs) Handles textParalelo22sp.LostFocus
-        rut_darformato_geodesica(textParalelo22sp.Text, "longitud")
+        rut_darformato_geodesica(textParalelo22sp.Text, "latitud")
     End Sub
 
     ''' <summary>
@@ -422,8 +422,8 @@ siguiente_linea:
         Dim textoaux As String
         Dim ind As Integer
 
-        ' An empty box stays empty instead of becoming 00º 00' 00.00000".
-        If texto = "" Then
+        ' An empty or blank box stays as it is instead of becoming 00º 00' 00.00000".
+        If Trim(texto) = "" Then
             Exit Sub
         End If
         rutpunto(texto)

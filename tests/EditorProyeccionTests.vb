@@ -21,7 +21,8 @@ Public Class EditorProyeccionTests
 
     ''' <summary>
     ''' The geodesy dialog on the shipped row opens it read-only with its parameters; on a user row it
-    ''' opens editable, and a changed false northing saved over the row is in Geodesica2.tab.
+    ''' opens editable, a blank coordinate box is left blank, and a changed false northing saved over
+    ''' the row is in Geodesica2.tab.
     ''' </summary>
     <Fact>
     Public Sub FilaOriginalSoloLecturaYFilaDeUsuarioSeGuarda()
@@ -38,10 +39,27 @@ Public Class EditorProyeccionTests
              End Sub)
 
         e = Abrir(Of FormEditCalGeo)(Sub() d.EditProyec.PerformClick())
+        Xdotool("windowfocus --sync " & EnUI(Function() e.Handle.ToInt64()))
+        Dim errores As New List(Of Exception)
+        Dim anotar As New Threading.ThreadExceptionEventHandler(Sub(s, a) errores.Add(a.Exception))
+        Dim latitud = ""
         EnUI(Sub()
                  Assert.True(e.Button_Guardar.Enabled)
                  Assert.False(e.textFalsoN.ReadOnly)
                  Assert.Equal("PT-TM06", e.textZona.Text.Trim())
+                 AddHandler Application.ThreadException, anotar
+                 e.TabControl.SelectedTab = e.pestaña2
+                 latitud = e.textLadCentral.Text
+                 e.textLadCentral.Text = "   "
+                 e.textLadCentral.Focus()
+                 e.textFalsoN.Focus()
+             End Sub)
+        Esperar(Function() e.textFalsoN.Focused)
+        EnUI(Sub()
+                 RemoveHandler Application.ThreadException, anotar
+                 Assert.Empty(errores)
+                 Assert.Equal("   ", e.textLadCentral.Text)
+                 e.textLadCentral.Text = latitud
                  e.textFalsoN.Text = "300000"
              End Sub)
         Abrir(Of FormMsgBox)(Sub() e.Button_Guardar.PerformClick())
