@@ -402,7 +402,8 @@ Public Class Form_configArchivos
         Dim resp As Integer
         Dim intro As String
         intro = ""
-        ' The name is cleared before the dialog, so cancelling leaves no GPS file name at all.
+        Dim nomAnteriorGPS As String = oProyecto.nomASC_puntosGPS
+        ' The name is cleared before the dialog and put back if the dialog is cancelled.
         oProyecto.nomASC_puntosGPS = ""
 
         ' Typing a name that does not exist is allowed; that case is handled below.
@@ -445,6 +446,8 @@ Public Class Form_configArchivos
 
             End If
 
+        Else
+            oProyecto.nomASC_puntosGPS = nomAnteriorGPS
         End If
     End Sub
 
@@ -462,8 +465,8 @@ Public Class Form_configArchivos
 
     Private Sub eligePuntosReplanteo_Click(sender As Object, e As EventArgs) Handles eligePuntosReplanteo.Click
 
-        ' The name is cleared before the dialog, so cancelling leaves it empty while the text box
-        ' keeps its old text.
+        Dim nomAnteriorReplanteo As String = oProyecto.nomASC_puntosReplanteo
+        ' The name is cleared before the dialog and put back if the dialog is cancelled.
         oProyecto.nomASC_puntosReplanteo = ""
         dialogoascReplanteo.FileName = ""
 
@@ -477,6 +480,8 @@ Public Class Form_configArchivos
             txtFicheroPuntosReplanteo.Text = oProyecto.nomASC_puntosReplanteo
             puntosReplanteocargado = False
             txtFicheroPuntosReplanteo.BackColor = Color.White
+        Else
+            oProyecto.nomASC_puntosReplanteo = nomAnteriorReplanteo
         End If
     End Sub
 

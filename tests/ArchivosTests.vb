@@ -56,6 +56,28 @@ Public Class ArchivosTests
         Assert.True(Pintado(f, 1080, 2010), "punto")
     End Sub
 
+    ''' <summary>Cancelling the choice of another GPS points file keeps the one chosen before.</summary>
+    <Fact>
+    Public Sub CancelarOtroFicheroGPSConservaElElegido()
+        Dim f = Programa.Iniciar(True)
+        Dim gps = Path.Combine(Carpeta, "conservado.gps")
+        Dim d = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+        ElegirFichero(Sub() d.eligePuntosGPS.PerformClick(), gps)
+        Responder(1)
+        Esperar(Function() File.Exists(gps))
+        d.BeginInvoke(New Action(Sub() d.eligePuntosGPS.PerformClick()))
+        Dim dialogo As Form = Nothing
+        Esperar(Function()
+                    dialogo = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                    Return dialogo IsNot Nothing
+                End Function)
+        EnUI(Sub() dialogo.CancelButton.PerformClick())
+        Esperar(Function() Not dialogo.Visible)
+        EnUI(Sub() d.Button_Aceptar.PerformClick())
+        Esperar(Function() Not d.Visible)
+        Assert.Equal(gps, oProyecto.nomASC_puntosGPS)
+    End Sub
+
     <Fact>
     Public Sub RechazaFicheroGPSConCabeceraErronea()
         Dim f = Programa.Iniciar(True)
