@@ -95,6 +95,13 @@ Partial Public Class Form_configGrua
         rutpunto(txtXcentroGrua.Text)
         rutpunto(txtYcentroGrua.Text)
 
+        rutpunto(txtXpunto1.Text)
+        rutpunto(txtYpunto1.Text)
+        rutpunto(txtXpunto2.Text)
+        rutpunto(txtYpunto2.Text)
+        rutpunto(txtXpunto3.Text)
+        rutpunto(txtYpunto3.Text)
+
         oProyecto.color_GPS1 = colGPS1.BackColor.ToArgb
         oProyecto.color_GPS2 = colGPS2.BackColor.ToArgb
 
