@@ -31,9 +31,13 @@ Partial Public Class Form_configGrua
         ' When drawing is disabled, nothing is rebuilt and the previous image stays.
         If dibujogruaEnabled = False Then Exit Sub
         ' A new bitmap is made on every call, so each redraw starts from a blank image.
+        If g_grua IsNot Nothing Then g_grua.Dispose()
+        If gmom_grua IsNot Nothing Then gmom_grua.Dispose()
+        Dim bmpAnterior As System.Drawing.Image = bmp_grua
         bmp_grua = New System.Drawing.Bitmap(PictureGrua.Width, PictureGrua.Height)
         g_grua = Graphics.FromImage(bmp_grua)
         PictureGrua.Image = bmp_grua
+        If bmpAnterior IsNot Nothing Then bmpAnterior.Dispose()
         gmom_grua = PictureGrua.CreateGraphics
 
         ' Fix truncates, so an odd width such as 401 puts the axis at 200.
@@ -69,9 +73,9 @@ Partial Public Class Form_configGrua
         ' ancho2 / maxlateral becomes Infinity, and the scale is set by the length alone.
         If pasolateral > sep And pasolateral > maxponton And pasolateral > maxancho Then maxlateral = pasolateral
         If sep > pasolateral And sep > maxponton And sep > maxancho Then maxlateral = sep
-        ' GPS2's lateral offset counts only in mode 3, and the crane width only in mode 2.
+        ' GPS2's lateral offset counts only in mode 3, and the crane width in every mode.
         If modalidad = 3 And maxponton > pasolateral And maxponton > sep And maxponton > maxancho Then maxlateral = maxponton
-        If modalidad = 2 And maxancho > sep And maxancho > maxponton And maxancho > pasolateral Then maxlateral = maxancho
+        If maxancho > sep And maxancho > maxponton And maxancho > pasolateral Then maxlateral = maxancho
 
         'buscamos en la separacion longitudinal, que sera la que cuente para la escala (Y), la escala, ademas de la separacion correspondiente a la distacncia min/max de alcance de gancho, es que actualmente esta la punta igual a 0
         'es decir el alto y el ancho menor que sean los que marquen la escala
