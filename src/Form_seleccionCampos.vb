@@ -185,6 +185,8 @@ Public Class Form_seleccionCampos
             End If
             If Trim(comparanombre) = Trim(nombreform) Then
                 existeNombre = True
+                etiqueta_nombre = mat_existentes(contador, 2)
+                indice = contador - 1
             End If
         Next
 
@@ -199,8 +201,7 @@ Public Class Form_seleccionCampos
                 End If
                 cadena = cadena + item2 + mat_listaSelec(i, 1)
             Next
-            ' Writes to the section of the entry selected in comboForms, not to the row whose name
-            ' matched.
+            ' Writes to the section of the row whose name matched.
             mINI.IniWrite(archivoDatos, etiqueta_nombre, "campos", cadena)
             mINI.IniWrite(archivoDatos, etiqueta_nombre, "tipo", Str(combotipo.SelectedIndex))
             miform = frase5
@@ -430,6 +431,8 @@ Public Class Form_seleccionCampos
         ' la entrada "0" es el defecto 
 
         If totalforms = 0 Then
+            inicializa_matOpciones()
+            llena_gridOpciones()
             Exit Sub
         End If
         comboForms.Items.Clear()
