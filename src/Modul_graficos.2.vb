@@ -98,6 +98,9 @@ Partial Module Modul_graficos
                 nuevoDrawRotatedText(g, "Arial", tamtexto, colorDataSolidBrush, texto, (coorx1 + 6), CType(coory1 - (tamtexto / 2) - 3 + tamtexto + 2, Integer), temptxt)
             End If
         Next
+        colorNPSolidBrush.Dispose()
+        colorCotaSolidBrush.Dispose()
+        colorDataSolidBrush.Dispose()
     End Sub
     Private Sub dibuja_Bloques_GPS(ByVal alist As ArrayList)
         Dim coorx1 As Double, coory1 As Double, coorx2 As Double, coory2 As Double
@@ -344,12 +347,16 @@ Partial Module Modul_graficos
                         Call conversion_coordenadas(fx1, fy1, fx2, fy2, coorx1, coory1, coorx2, coory2)
                         ' Height texts are prefixed with "_ " before drawing.
                         textoelemento = "_ " & textoelemento
+                        rotacion2 = CType(rotacion, Single)
+                        Call imagen_angul(rotacion2, valrad0)
                         If coorx1 > 0 And coorx1 < Form1.ventaplan.Width And coory1 > 0 And coory1 < Form1.ventaplan.Height Then
-                            nuevoDrawRotatedText(g, "Arial", 8, brushfondo, textoelemento, coorx1, coory1, rotacion2)
+                            nuevoDrawRotatedText(g, "Arial", 8, brushfondo, textoelemento, coorx1, coory1, CType(valrad0, Single))
                         End If
 
                     End If
                 End If
+
+                brushfondo.Dispose()
 
                 'Activamos interrupcion al mover el raton
                 If accion = 1009 Then
@@ -421,6 +428,7 @@ Partial Module Modul_graficos
 
         Dim tamtexto2 As Integer = radio2
         Call nuevoDrawRotatedText(g, "Arial", tamtexto2, lapices, "N", coorxr1 - (tamtexto2 * 0.7), cooryr1 - radio - 20, 0)
+        lapices.Dispose()
 
         ' Same sequence with the opposite angle, which undoes the compass rotation so later
         ' drawing on g is not turned.
