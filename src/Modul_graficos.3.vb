@@ -5,7 +5,7 @@ Partial Module Modul_graficos
 
     Public Sub pinta_recta3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         ' visibilidad becomes the alpha channel, so it must be 0 to 255 or FromArgb throws.
-        Dim myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
+        Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
         Dim dashValues As Single() = New Single(3) {}
 
         If tipolinea = 1 Then
@@ -57,6 +57,7 @@ Partial Module Modul_graficos
         End If
 
         gggdibu.DrawLine(myPen, x1, y1, x2, y2)
+        End Using
     End Sub
 
     Public Sub nuevoDrawRotatedRectangulo(ByVal gr As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal largo As Single, ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal presentacion As Integer, ByVal colordibu As System.Drawing.Color, ByVal colorborde As System.Drawing.Color, ByVal visibilidad As Integer, ByVal orientacion_grados As Single)
@@ -75,6 +76,22 @@ Partial Module Modul_graficos
 
         If tipolinea = 1 Then
             myPen.DashStyle = Drawing2D.DashStyle.Solid
+        End If
+        If tipolinea = 2 Then
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = New Single() {20, 8, 20, 8}
+        End If
+        If tipolinea = 3 Then
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = New Single() {20, 8, 4, 8}
+        End If
+        If tipolinea = 4 Then
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = New Single() {4, 8, 4, 8}
+        End If
+        If tipolinea = 5 Then
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = New Single() {4, 16, 4, 16}
         End If
 
         ' Appended translate, rotate and translate back turn the drawing about (x1, y1). Positive
@@ -105,6 +122,10 @@ Partial Module Modul_graficos
         gr.RotateTransform(-orientacion_grados, System.Drawing.Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(CType(xcentro, Single), CType(ycentro, Single), System.Drawing.Drawing2D.MatrixOrder.Append)
 
+        myPen.Dispose()
+        myPen2.Dispose()
+        myPenborde.Dispose()
+        myBrushOprim.Dispose()
     End Sub
 
     Public Sub nuevoDrawRotatedText(ByVal gr As System.Drawing.Graphics, ByVal fuentetex As String, ByVal tamtex As Integer, ByVal the_brush As System.Drawing.Brush, ByVal txt As String, ByVal x As Integer, ByVal y As Integer, ByVal angle_degrees As Single)
@@ -133,14 +154,16 @@ Partial Module Modul_graficos
         gr.RotateTransform(-angle_degrees, System.Drawing.Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(CType(x, Single), CType(y, Single), System.Drawing.Drawing2D.MatrixOrder.Append)
 
+        myFontcar.Dispose()
+        the_format.Dispose()
     End Sub
 
     Public Sub pinta_circulo3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal radio As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
-        Dim myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
+        Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
         Dim dashValues As Single() = New Single(3) {}
         Dim extremox As Single, extremoy As Single
         Dim anchura As Single, altura As Single
-        Dim myBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(visibilidad, color))
+        Using myBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(visibilidad, color))
 
 
         If tipolinea = 2 Then
@@ -161,10 +184,16 @@ Partial Module Modul_graficos
             dashValues(2) = 4
             dashValues(3) = 8
         End If
+        If tipolinea = 5 Then
+            dashValues(0) = 4
+            dashValues(1) = 16
+            dashValues(2) = 4
+            dashValues(3) = 16
+        End If
 
-        ' tipolinea 0 fills the circle and 1 draws a solid outline. Any other value uses the dash
-        ' array.
-        If tipolinea = 0 Or tipolinea = 1 Then
+        ' tipolinea 0 fills the circle and 1 draws a solid outline. Values 2 to 5 use the dash
+        ' array, and any other value a solid pen.
+        If tipolinea < 2 Or tipolinea > 5 Then
             myPen.DashStyle = Drawing2D.DashStyle.Solid
         Else
             myPen.DashStyle = Drawing2D.DashStyle.Custom
@@ -193,10 +222,12 @@ Partial Module Modul_graficos
         Else
             gggdibu.FillEllipse(myBrush, extremox, extremoy, anchura, altura)
         End If
+        End Using
+        End Using
     End Sub
 
     Public Sub pinta_cuadro3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal ancho As Single, ByVal alto As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
-        Dim myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
+        Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
         Dim dashValues As Single() = New Single(3) {}
 
         If tipolinea = 1 Then
@@ -244,6 +275,7 @@ Partial Module Modul_graficos
 
         ' (x1, y1) is the top-left corner here, not the centre as in nuevoDrawRotatedRectangulo.
         gggdibu.DrawRectangle(myPen, x1, y1, ancho, alto)
+        End Using
 
     End Sub
 
