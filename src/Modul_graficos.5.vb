@@ -59,8 +59,9 @@ Partial Module Modul_graficos
                     Exit Sub
                 End If
 
-                ' codic is only assigned on 5-field rows, so a 4-field row leaves it as it was in
+                ' codic is only assigned on 5-field rows, so a 4-field row keeps the value of a new
                 ' registropuntos.
+                registropuntos = New regispuntosReplanteo
                 registropuntos.npunto = ndato(0)
                 registropuntos.coorx = Val(ndato(1))
                 registropuntos.coory = Val(ndato(2))
@@ -377,60 +378,54 @@ SIGUIENTE:
 
         End If
 
-        ' This branch tests numcolor and sets colorgeneral exactly as the "AutoCad-VB" branch
-        ' does.
+        ' This branch tests colorgeneral and sets numcolor, using the same table as the
+        ' "AutoCad-VB" branch in reverse. A colour that two numbers share gets the first.
         If tipoconver = "VB-AutoCad" Then
-            If numcolor = 1 Then
-                colorgeneral = Color.Red
+            If Color.Red.Equals(colorgeneral) Then
+                numcolor = 1
             End If
-            If numcolor = 2 Then
-                colorgeneral = Color.Yellow
+            If Color.Yellow.Equals(colorgeneral) Then
+                numcolor = 2
             End If
-            If numcolor = 3 Then
-                colorgeneral = Color.Lime
+            If Color.Lime.Equals(colorgeneral) Then
+                numcolor = 3
             End If
-            If numcolor = 4 Then
-                colorgeneral = Color.Cyan
+            If Color.Cyan.Equals(colorgeneral) Then
+                numcolor = 4
             End If
-            If numcolor = 5 Then
-                colorgeneral = Color.Blue
+            If Color.Blue.Equals(colorgeneral) Then
+                numcolor = 5
             End If
-            If numcolor = 6 Then
-                colorgeneral = Color.Fuchsia
+            If Color.Fuchsia.Equals(colorgeneral) Then
+                numcolor = 6
             End If
-            If numcolor = 7 Then
-                colorgeneral = Color.White
+            If Color.White.Equals(colorgeneral) Then
+                numcolor = 7
             End If
-            If numcolor = 8 Then
-                colorgeneral = Color.Gray
+            If Color.Gray.Equals(colorgeneral) Then
+                numcolor = 8
             End If
-            If numcolor = 9 Then
-                colorgeneral = Color.LightGray
+            If Color.LightGray.Equals(colorgeneral) Then
+                numcolor = 9
             End If
-            If numcolor = 30 Then
-                colorgeneral = Color.DarkOrange
+            If Color.DarkOrange.Equals(colorgeneral) Then
+                numcolor = 30
             End If
-            If numcolor = 40 Then
-                colorgeneral = Color.Gold
+            If Color.Gold.Equals(colorgeneral) Then
+                numcolor = 40
             End If
-            If numcolor = 42 Then
-                colorgeneral = Color.DarkOrange
+            If Color.Green.Equals(colorgeneral) Then
+                numcolor = 92
             End If
-            If numcolor = 50 Then
-                colorgeneral = Color.Yellow
+            If Color.DodgerBlue.Equals(colorgeneral) Then
+                numcolor = 150
             End If
-            If numcolor = 92 Then
-                colorgeneral = Color.Green
-            End If
-            If numcolor = 150 Then
-                colorgeneral = Color.DodgerBlue
-            End If
-            If numcolor = 202 Then
-                colorgeneral = Color.DarkOrchid
+            If Color.DarkOrchid.Equals(colorgeneral) Then
+                numcolor = 202
             End If
 
-            If numcolor = 251 Or numcolor = 252 Then
-                colorgeneral = Color.DimGray
+            If Color.DimGray.Equals(colorgeneral) Then
+                numcolor = 251
             End If
         End If
 
