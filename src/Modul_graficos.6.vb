@@ -540,12 +540,14 @@ Partial Module Modul_graficos
                         oMov.tipolineacirculocaptura = 1 'linea continua
                         oMov.grosorcirculocaptura = 2
                         oMov.circulocapturaactivo = True
+                        oMov.cuadrocapturaactivo = False
 
                         oMov.dibujar_Moviles()
 
                     End If
                     ' The five-letter prefix matches all four fondo tags returned by the search.
                     If Mid(Oextrem, 1, 5) = "fondo" Then
+                        oMov.circulocapturaactivo = False
                         oMov.xextremo1cuadrocaptura = cooridenadax1 - 6
                         oMov.yextremo1cuadrocaptura = cooridenaday1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -598,10 +600,12 @@ Partial Module Modul_graficos
                         oMov.grosorcirculocaptura = 2
                         oMov.circulocapturaactivo = True
 
+                        oMov.cuadrocapturaactivo = False
                         oMov.dibujar_Moviles()
 
                     End If
                     If Mid(Oextrem, 1, 5) = "fondo" Then
+                        oMov.circulocapturaactivo = False
                         oMov.xextremo1cuadrocaptura = cooridenadax1 - 6
                         oMov.yextremo1cuadrocaptura = cooridenaday1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -699,10 +703,12 @@ Partial Module Modul_graficos
                         oMov.tipolineacirculocaptura = 1 'linea continua
                         oMov.grosorcirculocaptura = 2
                         oMov.circulocapturaactivo = True
+                        oMov.cuadrocapturaactivo = False
 
                         oMov.dibujar_Moviles()
                     End If
                     If Mid(Oextrem, 1, 5) = "fondo" Then
+                        oMov.circulocapturaactivo = False
                         oMov.xextremo1cuadrocaptura = cooridenadax1 - 6
                         oMov.yextremo1cuadrocaptura = cooridenaday1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -765,11 +771,13 @@ Partial Module Modul_graficos
                         oMov.tipolineacirculocaptura = 1 'linea continua
                         oMov.grosorcirculocaptura = 2
                         oMov.circulocapturaactivo = True
+                        oMov.cuadrocapturaactivo = False
 
 
                         oMov.dibujar_Moviles()
                     End If
                     If Mid(Oextrem, 1, 5) = "fondo" Then
+                        oMov.circulocapturaactivo = False
                         oMov.xextremo1cuadrocaptura = cooridenadax1 - 6
                         oMov.yextremo1cuadrocaptura = cooridenaday1 - 6
                         oMov.anchuracuadrocaptura = 12
