@@ -154,11 +154,13 @@ Partial Module Modul_graficos
 
 
                 '-------Dibujo Brujula Inicial------------'
+                Dim imagenAnterior As Drawing.Image = Form1.ventaBrujulaAprox.Image
                 bmp_brujula = New Drawing.Bitmap(Form1.ventaBrujulaAprox.Width, Form1.ventaBrujulaAprox.Height)
                 ' A new bitmap of the panel size is built on every call and becomes the panel
                 ' image, so nothing from the previous frame remains.
                 gr = Graphics.FromImage(bmp_brujula)
                 Form1.ventaBrujulaAprox.Image = bmp_brujula
+                If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
 
                 xcentro = Form1.ventaBrujulaAprox.Width / 2
                 ycentro = Form1.ventaBrujulaAprox.Height / 2
@@ -220,14 +222,17 @@ Partial Module Modul_graficos
 
                 nuevoDrawRotatedText(gr, "Arial", escala_tam_letra, brushTexto, textoazimutocimut, xtexto1, ytexto1, 0)
                 nuevoDrawRotatedText(gr, "Arial", escala_tam_letra, brushTexto, anotextlecturaD, xtexto2, ytexto2, 0)
+                gr.Dispose()
 
             End If
 
             If oProyec.puntosreplanteo_distancia <= 5 Then
                 '-------Dibujo Plano------------'
+                Dim imagenAnterior As Drawing.Image = Form1.ventaBrujulaAprox.Image
                 bmp_brujula = New Drawing.Bitmap(Form1.ventaBrujulaAprox.Width, Form1.ventaBrujulaAprox.Height)
                 gr = Graphics.FromImage(bmp_brujula)
                 Form1.ventaBrujulaAprox.Image = bmp_brujula
+                If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
 
                 colorRejilla = Color.FromArgb(CInt(oProyecto.color_rejilla))
                 xcentro = Form1.ventaBrujulaAprox.Width / 2
@@ -413,6 +418,7 @@ Partial Module Modul_graficos
                 gr.TranslateTransform(-xcentro2, -ycentro2, Drawing2D.MatrixOrder.Append)
                 gr.RotateTransform(-acimut, Drawing2D.MatrixOrder.Append)
                 gr.TranslateTransform(xcentro2, ycentro2, Drawing2D.MatrixOrder.Append)
+                gr.Dispose()
 
             End If
         End If
@@ -449,7 +455,7 @@ Partial Module Modul_graficos
         Dim m, n As Double
         Dim alto, ancho As Integer
         Dim p, y, x, ycorte, xcorte As Double
-        Dim datos(2, 2) As Double
+        Dim datos(4, 2) As Double
         Dim mA, nA, mB, nB, mL1, nL1, mL2, nL2, mL3, nL3, mL4, nL4 As Double
         Dim dpc As Single
         Dim ml0, nl0, ml5, nl5, xa, ya As Double
