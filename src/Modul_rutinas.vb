@@ -245,6 +245,7 @@ Module Modul_rutinas
         msg1.frase = Trim(frase)
         msg1.ShowDialog()
         respuesta = msg1.respuestaMSG
+        msg1.Dispose()
     End Sub
 
 
