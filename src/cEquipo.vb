@@ -314,7 +314,7 @@ Public Class cEquipo
                     numSatVectorComponent = 0
                     dopVectorComponent = 0
                 Else
-                    Heading = Val(oBuffer.Heading_HDT)
+                    If Heading_Data Then Heading = Val(oBuffer.Heading_HDT)
                     eastVectorComponent = Val(oBuffer.east_VGK)
                     northVectorComponent = Val(oBuffer.North_VGK)
                     upVectorComponent = Val(oBuffer.Up_VGK)
