@@ -168,6 +168,11 @@ Public Class cGrua
 
             '1--Calculo punta pluma
             halla_angulo_centesimal(X_centro_base, Y_centro_base, X_GPS1, Y_GPS1, angEjegrua)
+            If dist_rad_lat > 0 Then
+                angEjegrua = angEjegrua - dist_pp_ej * (200 / pi)
+            ElseIf dist_rad_lat < 0 Then
+                angEjegrua = angEjegrua + dist_pp_ej * (200 / pi)
+            End If
             If dist_rad_fr = 0 Then
                 dist_rad_eje_real = dist_rad_disp_tr
             Else

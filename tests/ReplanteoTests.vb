@@ -78,6 +78,20 @@ Public Class ReplanteoTests
         Dim mostrado = EnUI(Function() {f.tlp2valX.Text, f.tlp2valY.Text}.Select(Function(t) Double.Parse(t.Trim())).ToArray())
         Assert.Equal(Math.Sqrt((mostrado(0) - 432200) ^ 2 + (mostrado(1) - 4585250) ^ 2), oProyecto.puntosreplanteo_distancia, 2)
 
+        ' In mode 2 with GPS1 3 m right of the boom and the base centre 10 m west of it, the compass
+        ' turns with the boom: the azimuth from the base centre to the tip, in gon.
+        Dim centro = (oGrua.coordenadaX_GPS1 - 10, oGrua.coordenadaY_GPS1)
+        EnUI(Sub()
+                 oProyecto.grua_longitud = 30
+                 oProyecto.grua_distlateralGPS1 = 3
+                 oProyecto.grua_Xcentro = centro.Item1
+                 oProyecto.grua_Ycentro = centro.Item2
+                 oProyecto.grua_Modalidad = enumCraneMode.pluma_planta
+             End Sub)
+        Esperar(Function() oGrua.coordenadaX_centrobaseGrua = centro.Item1)
+        Dim acimut = Math.Atan2(oGrua.coordenadaX_puntaGrua - centro.Item1, oGrua.coordenadaY_puntaGrua - centro.Item2) * 200 / Math.PI
+        Assert.Equal((acimut + 400) Mod 400, oGrua.angEjegrua, 3)
+
         ' The three layout buttons: plan only, compass only, both halves.
         EnUI(Sub()
                  Dim ancho = f.Width - 18 - f.ventaplan.Left
