@@ -138,66 +138,66 @@ Public Class cMoviles
             Dim red As Drawing.Color
             Bmp = New Bitmap(Form1.ventaplan.Width, Form1.ventaplan.Height)
             Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Bmp)
-            ' The picture box shows this bitmap from here on, so whatever is drawn before an
-            ' exception still appears.
-            Dim anterior As Image = Form1.ventaplan.Image
-            Form1.ventaplan.Image = Bmp
-            If anterior IsNot Nothing AndAlso anterior IsNot Bmp_copia Then anterior.Dispose()
-            ' Only the local variable is reassigned; g still targets the new bitmap, so Bmp_copia
-            ' is copied in as the background and never drawn on.
-            Bmp = Bmp_copia
-            g.DrawImage(Bmp, New Point(0, 0))
-            If GPSactivo Then
-                ' The setting is stored as text and must equal "true" exactly.
-                If oProyecto.GPS_mostrar = "true" Then
-                    If GPS1_util Then
-                        pinta_circulo3(g, xextremo1GPS1, yextremo1GPS1, radioGPS, tipolineaGPS, grosorGPS, colorGPS1, 255)
-                        ' The cross arms extend radioGPS either side of the centre, so they span
-                        ' the marker circle's diameter.
-                        pinta_recta3(g, xextremo1GPS1 - radioGPS, yextremo1GPS1, xextremo1GPS1 + radioGPS, yextremo1GPS1, tipolineacruz, grosorCruz, colorGPS1, 255)
-                        pinta_recta3(g, xextremo1GPS1, yextremo1GPS1 - radioGPS, xextremo1GPS1, yextremo1GPS1 + radioGPS, tipolineacruz, grosorCruz, colorGPS1, 255)
+                ' The picture box shows this bitmap from here on, so whatever is drawn before an
+                ' exception still appears.
+                Dim anterior As Image = Form1.ventaplan.Image
+                Form1.ventaplan.Image = Bmp
+                If anterior IsNot Nothing AndAlso anterior IsNot Bmp_copia Then anterior.Dispose()
+                ' Only the local variable is reassigned; g still targets the new bitmap, so Bmp_copia
+                ' is copied in as the background and never drawn on.
+                Bmp = Bmp_copia
+                g.DrawImage(Bmp, New Point(0, 0))
+                If GPSactivo Then
+                    ' The setting is stored as text and must equal "true" exactly.
+                    If oProyecto.GPS_mostrar = "true" Then
+                        If GPS1_util Then
+                            pinta_circulo3(g, xextremo1GPS1, yextremo1GPS1, radioGPS, tipolineaGPS, grosorGPS, colorGPS1, 255)
+                            ' The cross arms extend radioGPS either side of the centre, so they span
+                            ' the marker circle's diameter.
+                            pinta_recta3(g, xextremo1GPS1 - radioGPS, yextremo1GPS1, xextremo1GPS1 + radioGPS, yextremo1GPS1, tipolineacruz, grosorCruz, colorGPS1, 255)
+                            pinta_recta3(g, xextremo1GPS1, yextremo1GPS1 - radioGPS, xextremo1GPS1, yextremo1GPS1 + radioGPS, tipolineacruz, grosorCruz, colorGPS1, 255)
+                        End If
+                        ' Mode 3 is the only mode that draws the second antenna.
+                        If modo = 3 And GPS2_util Then
+                            pinta_circulo3(g, xextremo1GPS2, yextremo1GPS2, radioGPS, tipolineaGPS, grosorGPS, colorGPS2, 255)
+                            pinta_recta3(g, xextremo1GPS2 - radioGPS, yextremo1GPS2, xextremo1GPS2 + radioGPS, yextremo1GPS2, tipolineacruz, grosorCruz, colorGPS2, 255)
+                            pinta_recta3(g, xextremo1GPS2, yextremo1GPS2 - radioGPS, xextremo1GPS2, yextremo1GPS2 + radioGPS, tipolineacruz, grosorCruz, colorGPS2, 255)
+                        End If
                     End If
-                    ' Mode 3 is the only mode that draws the second antenna.
-                    If modo = 3 And GPS2_util Then
-                        pinta_circulo3(g, xextremo1GPS2, yextremo1GPS2, radioGPS, tipolineaGPS, grosorGPS, colorGPS2, 255)
-                        pinta_recta3(g, xextremo1GPS2 - radioGPS, yextremo1GPS2, xextremo1GPS2 + radioGPS, yextremo1GPS2, tipolineacruz, grosorCruz, colorGPS2, 255)
-                        pinta_recta3(g, xextremo1GPS2, yextremo1GPS2 - radioGPS, xextremo1GPS2, yextremo1GPS2 + radioGPS, tipolineacruz, grosorCruz, colorGPS2, 255)
+                    ' The crane needs GPS1 in mode 2, and both antennas in mode 3.
+                    If (modo = 2 And GPS1_util) Or (modo = 3 And GPS1_util And GPS2_util) Then
+                        ' Orange replaces the axis colour when GPS1_ModoEstadoMinimo is False, or when
+                        ' GPS2_ModoEstadoMinimo is False in mode 3. The axis, base and both sides
+                        ' share the one colour.
+                        If GPS1_ModoEstadoMinimo = False Or (modo = 3 And GPS2_ModoEstadoMinimo = False) Then
+                            red = Color.Orange
+                        Else
+                            red = coloreje
+                        End If
+                        pinta_recta3(g, xextremo1eje, yextremo1eje, xextremo2eje, yextremo2eje, tipolineaeje, grosoreje, red, 255)
+                        pinta_recta3(g, xextremo1base, yextremo1base, xextremo2base, yextremo2base, tipolineabase, grosorbase, red, 255)
+                        pinta_recta3(g, xextremo1L1, yextremo1L1, xextremo2L1, yextremo2L1, tipolineaLado, grosorLado, red, 255)
+                        pinta_recta3(g, xextremo1L2, yextremo1L2, xextremo2L2, yextremo2L2, tipolineaLado, grosorLado, red, 255)
+                        pinta_circulo3(g, xextremo1tracking, yextremo1tracking, radiotracking, tipolineatracking, grosortracking, colortracking, 255)
+                        ' A zero safety setting hides the circle. The test reads the project value,
+                        ' not radioseguridad.
+                        If perseguridad <> 0 Then
+                            pinta_circulo3(g, xextremo1segur, yextremo1segur, radioseguridad, tipolineasegur, grosorsegur, colorseguridad, 255)
+                        End If
                     End If
                 End If
-                ' The crane needs GPS1 in mode 2, and both antennas in mode 3.
-                If (modo = 2 And GPS1_util) Or (modo = 3 And GPS1_util And GPS2_util) Then
-                    ' Orange replaces the axis colour when GPS1_ModoEstadoMinimo is False, or when
-                    ' GPS2_ModoEstadoMinimo is False in mode 3. The axis, base and both sides
-                    ' share the one colour.
-                    If GPS1_ModoEstadoMinimo = False Or (modo = 3 And GPS2_ModoEstadoMinimo = False) Then
-                        red = Color.Orange
-                    Else
-                        red = coloreje
-                    End If
-                    pinta_recta3(g, xextremo1eje, yextremo1eje, xextremo2eje, yextremo2eje, tipolineaeje, grosoreje, red, 255)
-                    pinta_recta3(g, xextremo1base, yextremo1base, xextremo2base, yextremo2base, tipolineabase, grosorbase, red, 255)
-                    pinta_recta3(g, xextremo1L1, yextremo1L1, xextremo2L1, yextremo2L1, tipolineaLado, grosorLado, red, 255)
-                    pinta_recta3(g, xextremo1L2, yextremo1L2, xextremo2L2, yextremo2L2, tipolineaLado, grosorLado, red, 255)
-                    pinta_circulo3(g, xextremo1tracking, yextremo1tracking, radiotracking, tipolineatracking, grosortracking, colortracking, 255)
-                    ' A zero safety setting hides the circle. The test reads the project value,
-                    ' not radioseguridad.
-                    If perseguridad <> 0 Then
-                        pinta_circulo3(g, xextremo1segur, yextremo1segur, radioseguridad, tipolineasegur, grosorsegur, colorseguridad, 255)
-                    End If
+                ' The target is marked with two concentric circles in the capture-circle style, with
+                ' radius r and 2r, e.g. 10 and 20.
+                If oProyecto.puntosReplanteo__replanteando And oProyecto.puntosReplanteo_puntoCapturado Then
+                    pinta_circulo3(g, xpuntoReplan, ypuntoReplan, radiocirculocaptura, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
+                    pinta_circulo3(g, xpuntoReplan, ypuntoReplan, radiocirculocaptura * 2, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
                 End If
-            End If
-            ' The target is marked with two concentric circles in the capture-circle style, with
-            ' radius r and 2r, e.g. 10 and 20.
-            If oProyecto.puntosReplanteo__replanteando And oProyecto.puntosReplanteo_puntoCapturado Then
-                pinta_circulo3(g, xpuntoReplan, ypuntoReplan, radiocirculocaptura, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
-                pinta_circulo3(g, xpuntoReplan, ypuntoReplan, radiocirculocaptura * 2, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
-            End If
-            ' This runs even when GPSactivo is False. It still needs GPS1 and a captured point.
-            If GPS1_util And OrientaReplanteoactivo And oProyecto.puntosReplanteo_puntoCapturado Then pinta_recta3(g, xextremo1replan, yextremo1replan, xextremo2replan, yextremo2replan, tipolineaOrientaReplanteo, grosorOrientaReplanteo, colorOrientaReplanteo, 255)
-            If Medicionactivo Then pinta_recta3(g, xextremo1medir, yextremo1medir, xextremo2medir, yextremo2medir, tipolineamedir, grosormedir, colormedir, 255)
-            If circulocapturaactivo Then pinta_circulo3(g, xextremo1circulocaptura, yextremo1circulocaptura, radiocirculocaptura, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
-            If cuadrocapturaactivo Then pinta_cuadro3(g, xextremo1cuadrocaptura, yextremo1cuadrocaptura, anchuracuadrocaptura, alturacuadrocaptura, tipolineacuadrocaptura, grosorcuadrocaptura, colorcuadrocaptura, 255)
-            If cuadrozoomactivo Then pinta_cuadro3(g, xextremo1cuadrozoom, yextremo1cuadrozoom, anchuracuadrozoom, alturacuadrozoom, tipolineacuadrozoom, grosorcuadrozoom, colorcuadrozoom, 255)
+                ' This runs even when GPSactivo is False. It still needs GPS1 and a captured point.
+                If GPS1_util And OrientaReplanteoactivo And oProyecto.puntosReplanteo_puntoCapturado Then pinta_recta3(g, xextremo1replan, yextremo1replan, xextremo2replan, yextremo2replan, tipolineaOrientaReplanteo, grosorOrientaReplanteo, colorOrientaReplanteo, 255)
+                If Medicionactivo Then pinta_recta3(g, xextremo1medir, yextremo1medir, xextremo2medir, yextremo2medir, tipolineamedir, grosormedir, colormedir, 255)
+                If circulocapturaactivo Then pinta_circulo3(g, xextremo1circulocaptura, yextremo1circulocaptura, radiocirculocaptura, tipolineacirculocaptura, grosorcirculocaptura, colorcirculocaptura, 255)
+                If cuadrocapturaactivo Then pinta_cuadro3(g, xextremo1cuadrocaptura, yextremo1cuadrocaptura, anchuracuadrocaptura, alturacuadrocaptura, tipolineacuadrocaptura, grosorcuadrocaptura, colorcuadrocaptura, 255)
+                If cuadrozoomactivo Then pinta_cuadro3(g, xextremo1cuadrozoom, yextremo1cuadrozoom, anchuracuadrozoom, alturacuadrozoom, tipolineacuadrozoom, grosorcuadrozoom, colorcuadrozoom, 255)
             End Using
 
             ' dibufin ends True whether drawing completes or throws.

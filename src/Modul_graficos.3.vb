@@ -6,57 +6,57 @@ Partial Module Modul_graficos
     Public Sub pinta_recta3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         ' visibilidad becomes the alpha channel, so it must be 0 to 255 or FromArgb throws.
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-        Dim dashValues As Single() = New Single(3) {}
+            Dim dashValues As Single() = New Single(3) {}
 
-        If tipolinea = 1 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Solid
-        End If
-        ' Custom dash lengths are multiples of the pen width. With grosor 2, the 20/8 pattern
-        ' becomes 40 px dash and 16 px gap. A tipolinea outside 1 to 5 keeps the pen's default
-        ' solid style.
-        If tipolinea = 2 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 20
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 3 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 4 Then
-            dashValues(0) = 4
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 5 Then
-            dashValues(0) = 4
-            dashValues(1) = 16
-            dashValues(2) = 4
-            dashValues(3) = 16
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
+            If tipolinea = 1 Then
+                myPen.DashStyle = Drawing2D.DashStyle.Solid
+            End If
+            ' Custom dash lengths are multiples of the pen width. With grosor 2, the 20/8 pattern
+            ' becomes 40 px dash and 16 px gap. A tipolinea outside 1 to 5 keeps the pen's default
+            ' solid style.
+            If tipolinea = 2 Then
+                dashValues(0) = 20
+                dashValues(1) = 8
+                dashValues(2) = 20
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 3 Then
+                dashValues(0) = 20
+                dashValues(1) = 8
+                dashValues(2) = 4
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 4 Then
+                dashValues(0) = 4
+                dashValues(1) = 8
+                dashValues(2) = 4
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 5 Then
+                dashValues(0) = 4
+                dashValues(1) = 16
+                dashValues(2) = 4
+                dashValues(3) = 16
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
 
-        ' Skips the line if any end lies beyond ±982,000,000, which keeps far-off coordinates out
-        ' of GDI+, since it can fail on values this large.
-        If (x1 > 982000000.0# Or x2 > 982000000.0# Or y1 > 982000000.0# Or y2 > 982000000.0#) Then
-            Exit Sub
-        End If
-        If (x1 < -982000000.0# Or x2 < -982000000.0# Or y1 < -982000000.0# Or y2 < -982000000.0#) Then
-            Exit Sub
-        End If
+            ' Skips the line if any end lies beyond ±982,000,000, which keeps far-off coordinates out
+            ' of GDI+, since it can fail on values this large.
+            If (x1 > 982000000.0# Or x2 > 982000000.0# Or y1 > 982000000.0# Or y2 > 982000000.0#) Then
+                Exit Sub
+            End If
+            If (x1 < -982000000.0# Or x2 < -982000000.0# Or y1 < -982000000.0# Or y2 < -982000000.0#) Then
+                Exit Sub
+            End If
 
-        gggdibu.DrawLine(myPen, x1, y1, x2, y2)
+            gggdibu.DrawLine(myPen, x1, y1, x2, y2)
         End Using
     End Sub
 
@@ -160,121 +160,121 @@ Partial Module Modul_graficos
 
     Public Sub pinta_circulo3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal radio As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-        Dim dashValues As Single() = New Single(3) {}
-        Dim extremox As Single, extremoy As Single
-        Dim anchura As Single, altura As Single
-        Using myBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(visibilidad, color))
+            Dim dashValues As Single() = New Single(3) {}
+            Dim extremox As Single, extremoy As Single
+            Dim anchura As Single, altura As Single
+            Using myBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(visibilidad, color))
 
 
-        If tipolinea = 2 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 20
-            dashValues(3) = 8
-        End If
-        If tipolinea = 3 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-        End If
-        If tipolinea = 4 Then
-            dashValues(0) = 4
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-        End If
-        If tipolinea = 5 Then
-            dashValues(0) = 4
-            dashValues(1) = 16
-            dashValues(2) = 4
-            dashValues(3) = 16
-        End If
+                If tipolinea = 2 Then
+                    dashValues(0) = 20
+                    dashValues(1) = 8
+                    dashValues(2) = 20
+                    dashValues(3) = 8
+                End If
+                If tipolinea = 3 Then
+                    dashValues(0) = 20
+                    dashValues(1) = 8
+                    dashValues(2) = 4
+                    dashValues(3) = 8
+                End If
+                If tipolinea = 4 Then
+                    dashValues(0) = 4
+                    dashValues(1) = 8
+                    dashValues(2) = 4
+                    dashValues(3) = 8
+                End If
+                If tipolinea = 5 Then
+                    dashValues(0) = 4
+                    dashValues(1) = 16
+                    dashValues(2) = 4
+                    dashValues(3) = 16
+                End If
 
-        ' tipolinea 0 fills the circle and 1 draws a solid outline. Values 2 to 5 use the dash
-        ' array, and any other value a solid pen.
-        If tipolinea < 2 Or tipolinea > 5 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Solid
-        Else
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
+                ' tipolinea 0 fills the circle and 1 draws a solid outline. Values 2 to 5 use the dash
+                ' array, and any other value a solid pen.
+                If tipolinea < 2 Or tipolinea > 5 Then
+                    myPen.DashStyle = Drawing2D.DashStyle.Solid
+                Else
+                    myPen.DashStyle = Drawing2D.DashStyle.Custom
+                    myPen.DashPattern = dashValues
+                End If
 
-        extremox = x1 - radio
-        extremoy = y1 - radio
-        anchura = 2 * radio
-        altura = 2 * radio
+                extremox = x1 - radio
+                extremoy = y1 - radio
+                anchura = 2 * radio
+                altura = 2 * radio
 
 
-        ' Only the centre is range-checked, not the edges.
-        If (x1 > 982000000.0# Or y1 > 982000000.0#) Then
-            Exit Sub
-        End If
-        If (x1 < -982000000.0# Or y1 < -982000000.0#) Then
-            Exit Sub
-        End If
+                ' Only the centre is range-checked, not the edges.
+                If (x1 > 982000000.0# Or y1 > 982000000.0#) Then
+                    Exit Sub
+                End If
+                If (x1 < -982000000.0# Or y1 < -982000000.0#) Then
+                    Exit Sub
+                End If
 
-        ' Skips circles whose radius is under half a pixel.
-        If altura < 1 Or anchura < 1 Then Exit Sub
+                ' Skips circles whose radius is under half a pixel.
+                If altura < 1 Or anchura < 1 Then Exit Sub
 
-        If tipolinea > 0 Then
-            gggdibu.DrawArc(myPen, extremox, extremoy, anchura, altura, 0, 360)
-        Else
-            gggdibu.FillEllipse(myBrush, extremox, extremoy, anchura, altura)
-        End If
-        End Using
+                If tipolinea > 0 Then
+                    gggdibu.DrawArc(myPen, extremox, extremoy, anchura, altura, 0, 360)
+                Else
+                    gggdibu.FillEllipse(myBrush, extremox, extremoy, anchura, altura)
+                End If
+            End Using
         End Using
     End Sub
 
     Public Sub pinta_cuadro3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal ancho As Single, ByVal alto As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-        Dim dashValues As Single() = New Single(3) {}
+            Dim dashValues As Single() = New Single(3) {}
 
-        If tipolinea = 1 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Solid
-        End If
-        If tipolinea = 2 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 20
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 3 Then
-            dashValues(0) = 20
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 4 Then
-            dashValues(0) = 4
-            dashValues(1) = 8
-            dashValues(2) = 4
-            dashValues(3) = 8
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
-        If tipolinea = 5 Then
-            dashValues(0) = 4
-            dashValues(1) = 16
-            dashValues(2) = 4
-            dashValues(3) = 16
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = dashValues
-        End If
+            If tipolinea = 1 Then
+                myPen.DashStyle = Drawing2D.DashStyle.Solid
+            End If
+            If tipolinea = 2 Then
+                dashValues(0) = 20
+                dashValues(1) = 8
+                dashValues(2) = 20
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 3 Then
+                dashValues(0) = 20
+                dashValues(1) = 8
+                dashValues(2) = 4
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 4 Then
+                dashValues(0) = 4
+                dashValues(1) = 8
+                dashValues(2) = 4
+                dashValues(3) = 8
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
+            If tipolinea = 5 Then
+                dashValues(0) = 4
+                dashValues(1) = 16
+                dashValues(2) = 4
+                dashValues(3) = 16
+                myPen.DashStyle = Drawing2D.DashStyle.Custom
+                myPen.DashPattern = dashValues
+            End If
 
-        If (x1 > 982000000.0# Or y1 > 982000000.0#) Then
-            Exit Sub
-        End If
-        If (x1 < -982000000.0# Or y1 < -982000000.0#) Then
-            Exit Sub
-        End If
+            If (x1 > 982000000.0# Or y1 > 982000000.0#) Then
+                Exit Sub
+            End If
+            If (x1 < -982000000.0# Or y1 < -982000000.0#) Then
+                Exit Sub
+            End If
 
-        ' (x1, y1) is the top-left corner here, not the centre as in nuevoDrawRotatedRectangulo.
-        gggdibu.DrawRectangle(myPen, x1, y1, ancho, alto)
+            ' (x1, y1) is the top-left corner here, not the centre as in nuevoDrawRotatedRectangulo.
+            gggdibu.DrawRectangle(myPen, x1, y1, ancho, alto)
         End Using
 
     End Sub
