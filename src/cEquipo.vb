@@ -135,8 +135,8 @@ Public Class cEquipo
         'Control de existencia de datos del GGA
         Dim Flag_NewGGA As Boolean
         Dim Flag_NewGST As Boolean
-        Dim Falg_newHDT As Boolean
-        Dim Falg_newVGK As Boolean
+        Dim Flag_NewHDT As Boolean
+        Dim Flag_NewVGK As Boolean
         Dim Flag_NewVTG As Boolean
 
 
@@ -281,7 +281,7 @@ Public Class cEquipo
             Heading_Data = True
             If oBuffer.Time_Stamp_HDT > TimeStamp_HDT Then
                 'Update dades al buffer
-                Falg_newHDT = True
+                Flag_NewHDT = True
                 'HDT
                 HDT_NMEA = oBuffer.HDT_Str
                 TimeStamp_HDT = oBuffer.Time_Stamp_HDT
@@ -291,7 +291,7 @@ Public Class cEquipo
                     Heading = Val(oBuffer.Heading_HDT)
                 End If
             Else
-                Falg_newHDT = False
+                Flag_NewHDT = False
             End If
         End If
 
@@ -301,7 +301,7 @@ Public Class cEquipo
             VectorComponent_Data = True
             If oBuffer.Time_Stamp_VGK > TimeStamp_VGK Then
                 'Update dades al buffer
-                Falg_newVGK = True
+                Flag_NewVGK = True
 
                 'VGK
                 VGK_NMEA = oBuffer.VGK_Str
@@ -324,7 +324,7 @@ Public Class cEquipo
                 End If
 
             Else
-                Falg_newVGK = False
+                Flag_NewVGK = False
             End If
         End If
 
