@@ -422,13 +422,12 @@ Public Class Form_configArchivos
             ' An existing file is only recorded here; clearing the flag makes Aceptar load it.
             If File.Exists(oProyecto.nomASC_puntosGPS) = False Then
                 mensaje(frase21, "SN", frase0, resp)
-                ' 7 and 6 are the standard MsgBoxResult values for No and Yes.
-                If 7 = resp Then
+                If resp = MsgBoxResult.No Then
                     puntosGPScargado = False
                     txtFicheroPuntosGPS.BackColor = Color.White
                     Exit Sub
                 End If
-                If 6 = resp Then
+                If resp = MsgBoxResult.Yes Then
                     txtFicheroPuntosGPS.Text = oProyecto.nomASC_puntosGPS
                     txtFicheroPuntosGPS.BackColor = Color.White
                     cargar_GPS_puntos(oProyecto.nomASC_puntosGPS, alist4, intro)
