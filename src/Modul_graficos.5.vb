@@ -59,8 +59,8 @@ Partial Module Modul_graficos
                     Exit Sub
                 End If
 
-                ' codic is only assigned on 5-field rows, so a 4-field row keeps the value of a new
-                ' registropuntos.
+                ' Each row starts a new record and codic is only assigned on 5-field rows, so a 4-field
+                ' row has no code.
                 registropuntos = New regispuntosReplanteo
                 registropuntos.npunto = ndato(0)
                 registropuntos.coorx = Val(ndato(1))
