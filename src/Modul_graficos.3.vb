@@ -6,46 +6,7 @@ Partial Module Modul_graficos
     Public Sub pinta_recta3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         ' visibilidad becomes the alpha channel, so it must be 0 to 255 or FromArgb throws.
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-            Dim dashValues As Single() = New Single(3) {}
-
-            If tipolinea = 1 Then
-                myPen.DashStyle = Drawing2D.DashStyle.Solid
-            End If
-            ' Custom dash lengths are multiples of the pen width. With grosor 2, the 20/8 pattern
-            ' becomes 40 px dash and 16 px gap. A tipolinea outside 1 to 5 keeps the pen's default
-            ' solid style.
-            If tipolinea = 2 Then
-                dashValues(0) = 20
-                dashValues(1) = 8
-                dashValues(2) = 20
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 3 Then
-                dashValues(0) = 20
-                dashValues(1) = 8
-                dashValues(2) = 4
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 4 Then
-                dashValues(0) = 4
-                dashValues(1) = 8
-                dashValues(2) = 4
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 5 Then
-                dashValues(0) = 4
-                dashValues(1) = 16
-                dashValues(2) = 4
-                dashValues(3) = 16
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
+            rut_estilo_linea(myPen, tipolinea)
 
             ' Skips the line if any end lies beyond ±982,000,000, which keeps far-off coordinates out
             ' of GDI+, since it can fail on values this large.
@@ -58,6 +19,52 @@ Partial Module Modul_graficos
 
             gggdibu.DrawLine(myPen, x1, y1, x2, y2)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Gives the pen the style of line type tipolinea: 1 solid, 2 to 5 a custom dash pattern.
+    ''' </summary>
+    Private Sub rut_estilo_linea(ByVal myPen As System.Drawing.Pen, ByVal tipolinea As Integer)
+        Dim dashValues As Single() = New Single(3) {}
+
+        If tipolinea = 1 Then
+            myPen.DashStyle = Drawing2D.DashStyle.Solid
+        End If
+        ' Custom dash lengths are multiples of the pen width. With grosor 2, the 20/8 pattern
+        ' becomes 40 px dash and 16 px gap. A tipolinea outside 1 to 5 keeps the pen's default
+        ' solid style.
+        If tipolinea = 2 Then
+            dashValues(0) = 20
+            dashValues(1) = 8
+            dashValues(2) = 20
+            dashValues(3) = 8
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = dashValues
+        End If
+        If tipolinea = 3 Then
+            dashValues(0) = 20
+            dashValues(1) = 8
+            dashValues(2) = 4
+            dashValues(3) = 8
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = dashValues
+        End If
+        If tipolinea = 4 Then
+            dashValues(0) = 4
+            dashValues(1) = 8
+            dashValues(2) = 4
+            dashValues(3) = 8
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = dashValues
+        End If
+        If tipolinea = 5 Then
+            dashValues(0) = 4
+            dashValues(1) = 16
+            dashValues(2) = 4
+            dashValues(3) = 16
+            myPen.DashStyle = Drawing2D.DashStyle.Custom
+            myPen.DashPattern = dashValues
+        End If
     End Sub
 
     Public Sub nuevoDrawRotatedRectangulo(ByVal gr As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal largo As Single, ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal presentacion As Integer, ByVal colordibu As System.Drawing.Color, ByVal colorborde As System.Drawing.Color, ByVal visibilidad As Integer, ByVal orientacion_grados As Single)
@@ -74,25 +81,7 @@ Partial Module Modul_graficos
         xcentro = x1
         ycentro = y1
 
-        If tipolinea = 1 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Solid
-        End If
-        If tipolinea = 2 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = New Single() {20, 8, 20, 8}
-        End If
-        If tipolinea = 3 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = New Single() {20, 8, 4, 8}
-        End If
-        If tipolinea = 4 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = New Single() {4, 8, 4, 8}
-        End If
-        If tipolinea = 5 Then
-            myPen.DashStyle = Drawing2D.DashStyle.Custom
-            myPen.DashPattern = New Single() {4, 16, 4, 16}
-        End If
+        rut_estilo_linea(myPen, tipolinea)
 
         ' Appended translate, rotate and translate back turn the drawing about (x1, y1). Positive
         ' degrees turn clockwise on screen because y points down.
@@ -160,45 +149,13 @@ Partial Module Modul_graficos
 
     Public Sub pinta_circulo3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal radio As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-            Dim dashValues As Single() = New Single(3) {}
             Dim extremox As Single, extremoy As Single
             Dim anchura As Single, altura As Single
             Using myBrush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(visibilidad, color))
 
 
-                If tipolinea = 2 Then
-                    dashValues(0) = 20
-                    dashValues(1) = 8
-                    dashValues(2) = 20
-                    dashValues(3) = 8
-                End If
-                If tipolinea = 3 Then
-                    dashValues(0) = 20
-                    dashValues(1) = 8
-                    dashValues(2) = 4
-                    dashValues(3) = 8
-                End If
-                If tipolinea = 4 Then
-                    dashValues(0) = 4
-                    dashValues(1) = 8
-                    dashValues(2) = 4
-                    dashValues(3) = 8
-                End If
-                If tipolinea = 5 Then
-                    dashValues(0) = 4
-                    dashValues(1) = 16
-                    dashValues(2) = 4
-                    dashValues(3) = 16
-                End If
-
-                ' tipolinea 0 fills the circle and 1 draws a solid outline. Values 2 to 5 use the dash
-                ' array, and any other value a solid pen.
-                If tipolinea < 2 Or tipolinea > 5 Then
-                    myPen.DashStyle = Drawing2D.DashStyle.Solid
-                Else
-                    myPen.DashStyle = Drawing2D.DashStyle.Custom
-                    myPen.DashPattern = dashValues
-                End If
+                ' tipolinea 0 fills the circle; a higher one draws the outline in that line type.
+                rut_estilo_linea(myPen, tipolinea)
 
                 extremox = x1 - radio
                 extremoy = y1 - radio
@@ -228,43 +185,7 @@ Partial Module Modul_graficos
 
     Public Sub pinta_cuadro3(ByVal gggdibu As System.Drawing.Graphics, ByVal x1 As Single, ByVal y1 As Single, ByVal ancho As Single, ByVal alto As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal color As System.Drawing.Color, ByVal visibilidad As Integer)
         Using myPen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(visibilidad, color), grosor)
-            Dim dashValues As Single() = New Single(3) {}
-
-            If tipolinea = 1 Then
-                myPen.DashStyle = Drawing2D.DashStyle.Solid
-            End If
-            If tipolinea = 2 Then
-                dashValues(0) = 20
-                dashValues(1) = 8
-                dashValues(2) = 20
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 3 Then
-                dashValues(0) = 20
-                dashValues(1) = 8
-                dashValues(2) = 4
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 4 Then
-                dashValues(0) = 4
-                dashValues(1) = 8
-                dashValues(2) = 4
-                dashValues(3) = 8
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
-            If tipolinea = 5 Then
-                dashValues(0) = 4
-                dashValues(1) = 16
-                dashValues(2) = 4
-                dashValues(3) = 16
-                myPen.DashStyle = Drawing2D.DashStyle.Custom
-                myPen.DashPattern = dashValues
-            End If
+            rut_estilo_linea(myPen, tipolinea)
 
             If (x1 > 982000000.0# Or y1 > 982000000.0#) Then
                 Exit Sub
