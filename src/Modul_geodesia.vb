@@ -1667,15 +1667,15 @@ salir_DatumExistente:
         ''calculo que tramo pasar a la funcion interpola para obtener la cota del punto solicitado
         inc_col = (LonFin - LonOrigen) / (NumeroFilas - 1)
         inc_fil = (LatFin - LatOrigen) / (NumeroColumnas - 1)
-        ' Column numbers are 1-based and point to the nearest node. EGM96 example, longitude 2.1:
-        ' Round(8.4) + 1 = 9, the node at 2.0º, and colfin is 10, at 2.25º. Math.Round sends
-        ' halves to the even integer, so 8.5 gives 8 and 9.5 gives 10.
-        colorigen = Math.Round((longitud - LonOrigen) / inc_col) + 1
-        colfin = Math.Round((longitud - LonOrigen) / inc_col) + 2
-        ' EGM96 example, latitude 41.3: Round(194.8) = 195. The lines below place that row at 90 -
-        ' 194 * 0.25 = 41.5º, and filafin 196 at 41.25º.
-        filaorigen = Math.Round((latitud - LatOrigen) / inc_fil)
-        filafin = Math.Round((latitud - LatOrigen) / inc_fil) + 1
+        ' Column numbers are 1-based and colorigen is the node at or west of the point. EGM96
+        ' example, longitude 2.2: Truncate(8.8) + 1 = 9, the node at 2.0º, and colfin is 10, at
+        ' 2.25º.
+        colorigen = Math.Truncate((longitud - LonOrigen) / inc_col) + 1
+        colfin = Math.Truncate((longitud - LonOrigen) / inc_col) + 2
+        ' EGM96 example, latitude 41.4: Truncate(194.4) + 1 = 195. The lines below place that row
+        ' at 90 - 194 * 0.25 = 41.5º, and filafin 196 at 41.25º.
+        filaorigen = Math.Truncate((latitud - LatOrigen) / inc_fil) + 1
+        filafin = Math.Truncate((latitud - LatOrigen) / inc_fil) + 2
         If Math.Truncate((longitud - LonOrigen) / inc_col) + 1 > 0 Then
             latmaxcolorigen = LonOrigen + (colorigen - 1) * longincre2
         Else
