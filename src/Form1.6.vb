@@ -108,11 +108,11 @@ Partial Public Class Form1
                 Call calcular_Proyectadas(Val(oEquipo.Longitud_Str), Val(oEquipo.Latitud_Str), oEquipo.GEO_CotaElipsoidal, 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
                 ' With no geoid model and the constant option set, the orthometric height is the
                 ' ellipsoidal height plus the project constant. For example, 52.310 + (-49.800) =
-                ' 2.510. In every other case it is set equal to the ellipsoidal height, replacing
-                ' the value returned by calcular_Proyectadas.
+                ' 2.510. With neither it equals the ellipsoidal height. With a geoid model it is the
+                ' value returned by calcular_Proyectadas.
                 If oProyecto.geo_Geoide = 0 And oProyecto.geo_checkConstante = 1 Then
                     cotaOrtonormal = cotaElipsoidal + Val(oProyecto.geo_Constante)
-                Else
+                ElseIf oProyecto.geo_Geoide = 0 Then
                     cotaOrtonormal = cotaElipsoidal
                 End If
 
@@ -142,7 +142,7 @@ Partial Public Class Form1
                 Call calcular_Proyectadas(Val(oEquipo2.Longitud_Str), Val(oEquipo2.Latitud_Str), oEquipo2.GEO_CotaElipsoidal, 0, coordenadaX, coordenadaY, cotaElipsoidal, cotaOrtonormal, anguloProyeccion)
                 If oProyecto.geo_Geoide = 0 And oProyecto.geo_checkConstante = 1 Then
                     cotaOrtonormal = cotaElipsoidal + Val(oProyecto.geo_Constante)
-                Else
+                ElseIf oProyecto.geo_Geoide = 0 Then
                     cotaOrtonormal = cotaElipsoidal
                 End If
 

@@ -140,4 +140,28 @@ Public Class GeodesiaTests
         Assert.Equal(-106087.1216, xy(1), 0.001)
     End Sub
 
+    ''' <summary>
+    ''' With EGM96 chosen, the live height is the ellipsoidal height less the geoid height between
+    ''' the four nodes around the fix. Each node of the test grid holds its column plus its row, so
+    ''' at 41.385º N 2.1734º E (column 9.6936, row 195.46) the geoid height is 205.1536.
+    ''' </summary>
+    <Fact>
+    Public Sub GeoideEGM96RestaLaOndulacionEntreLosNodosDelPunto()
+        Dim geoide = Path.Combine(Carpeta, "Geoides", "EGM96.asc")
+        File.WriteAllLines(geoide, Enumerable.Range(1, 200).Select(Function(fila) String.Join(" ", Enumerable.Range(fila + 1, 1441))))
+        Try
+            Dim f = Iniciar(True)
+            Dim d = Abrir(Of Form_configGeodesia)(Sub() f.ToolconfigGeodesia.PerformClick())
+            EnUI(Sub()
+                     d.ComboGeoide.SelectedIndex = 1
+                     d.Button_Aceptar.PerformClick()
+                 End Sub)
+            ConexionTests.ConectarSimulacion(f, ConexionTests.LogDePrueba())
+            Assert.Equal(52.31 - 205.1536, Double.Parse(EnUI(Function() f.tlp3_valElev.Text)), 3)
+        Finally
+            PararTimer()
+            File.Delete(geoide)
+        End Try
+    End Sub
+
 End Class
