@@ -1240,6 +1240,8 @@ salir_DatumExistente:
         PI = 3.1415926535897931
         ' The geoid height is fetched only for ambito "global". A local call uses NN as passed.
         If ambito = "global" And Trim(TipoGeoide) <> "ninguno" Then
+            ' Cleared first: a points file that failed to load also leaves it set.
+            finalizar = False
             calcul_ondulacio(ambito, longrados, lonminutos, lonsegundos, latgrados, latminutos, latsegundos, NN)
             If finalizar = True Then
                 Exit Sub

@@ -156,8 +156,21 @@ Public Class GeodesiaTests
                      d.ComboGeoide.SelectedIndex = 1
                      d.Button_Aceptar.PerformClick()
                  End Sub)
-            ConexionTests.ConectarSimulacion(f, ConexionTests.LogDePrueba())
-            Assert.Equal(52.31 - 205.1536, Double.Parse(EnUI(Function() f.tlp3_valElev.Text)), 3)
+            ' A rejected points file, chosen with the replay, must not keep the geoid height out.
+            Dim malo = Path.Combine(Path.GetTempPath(), "malo.gps")
+            File.WriteAllText(malo, "# MODE, 1" & vbCrLf)
+            Dim a = Abrir(Of Form_configArchivos)(Sub() f.ToolconfigArchivos.PerformClick())
+            ElegirFichero(Sub() a.eligePuntosGPS.PerformClick(), malo)
+            ElegirFichero(Sub() a.eligeFicheroLog.PerformClick(), ConexionTests.LogDePrueba())
+            EnUI(Sub() a.CheckReproducirLog.Checked = True)
+            Abrir(Of FormMsgBox)(Sub() a.Button_Aceptar.PerformClick())
+            Responder(1)
+            Esperar(Function() Not a.Visible)
+            EnUI(Sub() Tecla(f, Keys.F1))
+            Esperar(Function() f.ToolStripLabel_GPS1.Text = "RTK,12")
+            Dim elevacion = Double.Parse(EnUI(Function() f.tlp3_valElev.Text))
+            EnUI(Sub() Tecla(f, Keys.F1))
+            Assert.Equal(52.31 - 205.1536, elevacion, 3)
         Finally
             PararTimer()
             File.Delete(geoide)
