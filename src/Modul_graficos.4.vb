@@ -542,7 +542,7 @@ Partial Module Modul_graficos
                                 GoTo 28
 
                             ElseIf Trim(campo1) = "1" Then
-                                textoacot = Val(campo2)
+                                textoacot = campo2
                                 GoTo 28
                             ElseIf Trim(campo1) = "50" Then
                                 ang_rotacion = Val(campo2)
@@ -612,7 +612,7 @@ Partial Module Modul_graficos
                                 z1 = Val(campo2)
                                 GoTo 528
                             ElseIf Trim(campo1) = "1" Then
-                                textoacot = (Val(campo2))
+                                textoacot = campo2
 
                                 GoTo 528
                             ElseIf Trim(campo1) = "11" Then

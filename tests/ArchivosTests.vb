@@ -106,4 +106,15 @@ Public Class ArchivosTests
         Assert.Equal({(0.0, 0.0, 10.0, 0.0), (10.0, 0.0, 10.0, 10.0)}, lista.Cast(Of regisfondo).Select(Function(r) (r.fx1, r.fy1, r.fx2, r.fy2)))
     End Sub
 
+    <Fact>
+    Public Sub TextoYMtextoGuardanSuTexto()
+        Programa.Iniciar()
+        Dim ruta = Path.Combine(Carpeta, "textos.dxf")
+        File.WriteAllText(ruta, String.Join(vbCrLf, "0", "SECTION", "2", "ENTITIES", "0", "TEXT", "8", "L1", "10", "0", "20", "0", "1", "Muelle 3",
+            "0", "MTEXT", "8", "L1", "10", "5", "20", "5", "1", "Zona B", "0", "ENDSEC", "0", "EOF") & vbCrLf)
+        Dim lista As New ArrayList, capas(10) As String, n As Integer
+        EnUI(Sub() cargar_fondoDXF_matcapas(ruta, lista, n, capas))
+        Assert.Equal({"Muelle 3", "Zona B"}, lista.Cast(Of regisfondo).Select(Function(r) r.ftexto))
+    End Sub
+
 End Class
