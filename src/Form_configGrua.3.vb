@@ -152,13 +152,14 @@ Partial Public Class Form_configGrua
     End Sub
     Private Sub txtLargoGrua_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLargoGrua.LostFocus
 
-        ' Val reads only '.' as a decimal point and stops at the first other character. A comma
-        ' ends the number, so "12,5" reads as 12, and empty text reads as 0, which this line
-        ' raises to the minimum of 1.
+        ' Val reads only '.' as a decimal point and stops at the first other character, so
+        ' rutpunto first turns a comma, typed or written by Format, into '.'. "12,5" then reads as
+        ' 12.5. Empty text reads as 0, which the next line raises to the minimum of 1.
+        rutpunto(txtLargoGrua.Text)
         If Val(txtLargoGrua.Text) < 1 Then txtLargoGrua.Text = "1"
         If Val(txtLargoGrua.Text) > 200 Then txtLargoGrua.Text = "200"
 
-        ' Format uses the current culture's decimal separator, while Val reads only '.'.
+        ' Format uses the current culture's decimal separator, which rutpunto reads back.
         txtLargoGrua.Text = Format(Val(txtLargoGrua.Text), "0.000")
         rut_dibuja_grua()
 
@@ -174,6 +175,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtAnchoGrua_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAnchoGrua.LostFocus
+        rutpunto(txtAnchoGrua.Text)
         If Val(txtAnchoGrua.Text) < 1 Then txtAnchoGrua.Text = "1"
         ' Width is limited to the range 1 to 50, length to 1 to 200.
         If Val(txtAnchoGrua.Text) > 50 Then txtAnchoGrua.Text = "50"
@@ -192,6 +194,7 @@ Partial Public Class Form_configGrua
 
     End Sub
     Private Sub txtDistaSegur_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistaSegur.LostFocus
+        rutpunto(txtDistaSegur.Text)
         ' Safety distance is limited to the range 0 to 200; empty text reads as 0.
         If Val(txtDistaSegur.Text) < 0 Then txtDistaSegur.Text = "0"
         If Val(txtDistaSegur.Text) > 200 Then txtDistaSegur.Text = "200"
@@ -209,6 +212,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtDistFrontalTracking_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistFrontalTracking.LostFocus
+        rutpunto(txtDistFrontalTracking.Text)
         ' Offsets are checked against the length and width texts as they stand when this box loses
         ' focus. A later change to length or width does not recheck them.
         If Val(txtDistFrontalTracking.Text) > Val(txtLargoGrua.Text) Then
@@ -237,6 +241,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtDistLateralTracking_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistLateralTracking.LostFocus
+        rutpunto(txtDistLateralTracking.Text)
         If Val(txtDistLateralTracking.Text) > 0 And Val(txtDistLateralTracking.Text) > Val(txtAnchoGrua.Text) Then
             MsgBox(frase4, vbOKOnly + vbInformation, frase0)
             txtDistLateralTracking.Text = txtAnchoGrua.Text
@@ -264,6 +269,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtDistFrontalGPS1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistFrontalGPS1.LostFocus
+        rutpunto(txtDistFrontalGPS1.Text)
         ' The GPS1 frontal offset may not exceed the crane length; a larger value is reported and
         ' replaced by the length text.
         If Val(txtDistFrontalGPS1.Text) > Val(txtLargoGrua.Text) Then
@@ -289,6 +295,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtDistLateralGPS1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistLateralGPS1.LostFocus
+        rutpunto(txtDistLateralGPS1.Text)
         If Val(txtDistLateralGPS1.Text) > 0 And Val(txtDistLateralGPS1.Text) > Val(txtAnchoGrua.Text) Then
             MsgBox(frase6, vbOKOnly + vbInformation, frase0)
             txtDistLateralGPS1.Text = txtAnchoGrua.Text
@@ -313,6 +320,7 @@ Partial Public Class Form_configGrua
         End If
     End Sub
     Private Sub txtDistFrontalGPS2_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistFrontalGPS2.LostFocus
+        rutpunto(txtDistFrontalGPS2.Text)
         ' The GPS2 frontal offset follows the same length rule as tracking and GPS1.
         If Val(txtDistFrontalGPS2.Text) > Val(txtLargoGrua.Text) Then
             MsgBox(frase7, vbOKOnly + vbInformation, frase0)
@@ -338,6 +346,7 @@ Partial Public Class Form_configGrua
     End Sub
 
     Private Sub txtDistLateralGPS2_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistLateralGPS2.LostFocus
+        rutpunto(txtDistLateralGPS2.Text)
         ' GPS2 lateral follows the same width rule as the other lateral offsets. It is the last
         ' field in the Enter chain, so its KeyPress moves focus nowhere.
         If Val(txtDistLateralGPS2.Text) > 0 And Val(txtDistLateralGPS2.Text) > Val(txtAnchoGrua.Text) Then

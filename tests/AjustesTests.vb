@@ -105,6 +105,32 @@ Public Class AjustesTests
         Assert.Equal(antes, (Ini("Grua", "grua_longitud"), oProyecto.grua_longitud))
     End Sub
 
+    ''' <summary>
+    ''' A decimal comma in a crane box, typed ("12,5") or written by the dialog where the culture's
+    ''' separator is a comma ("2,500"), keeps its decimals when the box loses focus.
+    ''' </summary>
+    <Fact>
+    Public Sub GruaMedidasConComaConservanLosDecimales()
+        Dim f = Programa.Iniciar(True)
+        Dim cultura = Globalization.CultureInfo.CurrentCulture
+        ' The culture flows from this thread into each call run on the UI thread.
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        oProyecto.grua_seguridad = 2.5
+        Try
+            Dim d = Abrir(Of Form_configGrua)(Sub() f.ToolconfigGrua.PerformClick())
+            EnUI(Sub()
+                     d.txtLargoGrua.Focus()
+                     d.txtLargoGrua.Text = "12,5"
+                     d.txtDistaSegur.Focus()
+                     d.txtAnchoGrua.Focus()
+                     d.Button_Aceptar.PerformClick()
+                 End Sub)
+            Assert.Equal((12.5, 2.5), (oProyecto.grua_longitud, oProyecto.grua_seguridad))
+        Finally
+            Globalization.CultureInfo.CurrentCulture = cultura
+        End Try
+    End Sub
+
     <Fact>
     Public Sub BloqueAceptarGuardaYRedibujaCancelarNo()
         Dim f = PlanoTests.Iniciar()
